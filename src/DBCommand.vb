@@ -1,0 +1,80 @@
+Imports System.Data.SqlClient
+
+''' <summary>
+''' Each call opens its own connection and closes it in Finally, so no connection outlives a call.
+''' </summary>
+Public Class DBCommand
+    Shared Function NonSonderzeichen(ByVal text As String) As String
+        Select Case text
+            Case "'"
+                text = ""
+                Return text
+        End Select
+    End Function
+    ''' <summary>
+    ''' Any error in the query returns Nothing instead of throwing, so callers must allow for a
+    ''' missing table.
+    ''' </summary>
+    Shared Function Abfrage(ByVal SelectString As String) As DataTable
+        ' SQL-Verbindung
+        Dim myConnection As New SqlClient.SqlConnection _
+            ("workstation id=dbhost.example;packet size=4096;" & _
+            "integrated security=SSPI;data source=dbhost.example;" & _
+            "persist security info=False;initial catalog=Job2GoRenvania")
+
+        Dim objDataSet As DataSet = New DataSet
+        ' Adapter an die Datenbindung übergeben
+        Dim SqlCommand As New SqlDataAdapter(SelectString, myConnection)
+
+        ' SQL-Verbindung öffnen
+        Try
+            myConnection.Open()
+            ' DataAdapter mit Tabelle füllen
+            ' Hinweis: tablename ist ein Bezeichner, unter dem ein
+            ' Zugriff auf die Tabelle möglich ist
+            SqlCommand.Fill(objDataSet, "ergebnis")
+        Catch ex As Exception
+
+        Finally
+            ' SQL-Verbindung schließen
+            myConnection.Close()
+        End Try
+
+        ' The table exists only if Fill succeeded.
+        Return objDataSet.Tables("ergebnis")
+    End Function
+
+    ''' <summary>
+    ''' Runs one statement in a transaction. It returns True after commit and False after rollback.
+    ''' </summary>
+    Shared Function AktionsAbfrage(ByVal AktionString As String) As Boolean
+        ' SQL-Verbindung
+        Dim myConnection As New SqlClient.SqlConnection _
+            ("workstation id=dbhost.example;packet size=4096;" & _
+            "integrated security=SSPI;data source=dbhost.example;" & _
+            "persist security info=False;initial catalog=Job2GoRenvania")
+        Dim myTransaction As SqlTransaction
+        Dim flag As Boolean = True
+
+        Dim myCommand As New SqlCommand(AktionString, myConnection)
+
+        ' SQL-Verbindung öffnen
+        Try
+            myConnection.Open()
+            myTransaction = myConnection.BeginTransaction()
+            ' ADO.NET rejects a command on a connection with a pending transaction unless the
+            ' command is given that transaction.
+            myCommand.Transaction = myTransaction
+            myCommand.ExecuteNonQuery()
+            myTransaction.Commit()
+
+        Catch ex As Exception
+            myTransaction.Rollback()
+            flag = False
+        Finally
+            ' SQL-Verbindung schließen
+            myConnection.Close()
+        End Try
+        Return flag
+    End Function
+End Class
