@@ -18,9 +18,7 @@ Public Class DBCommand
     Shared Function Abfrage(ByVal SelectString As String) As DataTable
         ' SQL-Verbindung
         Dim myConnection As New SqlClient.SqlConnection _
-            ("workstation id=dbhost.example;packet size=4096;" & _
-            "integrated security=SSPI;data source=dbhost.example;" & _
-            "persist security info=False;initial catalog=Job2GoRenvania")
+            (System.Configuration.ConfigurationManager.ConnectionStrings("Job2GoRenvania").ConnectionString)
 
         Dim objDataSet As DataSet = New DataSet
         ' Adapter an die Datenbindung übergeben
@@ -50,9 +48,7 @@ Public Class DBCommand
     Shared Function AktionsAbfrage(ByVal AktionString As String) As Boolean
         ' SQL-Verbindung
         Dim myConnection As New SqlClient.SqlConnection _
-            ("workstation id=dbhost.example;packet size=4096;" & _
-            "integrated security=SSPI;data source=dbhost.example;" & _
-            "persist security info=False;initial catalog=Job2GoRenvania")
+            (System.Configuration.ConfigurationManager.ConnectionStrings("Job2GoRenvania").ConnectionString)
         Dim myTransaction As SqlTransaction
         Dim flag As Boolean = True
 

@@ -1,0 +1,1 @@
+<%@ Application Inherits="Job2GoRenvania.Global" %>

@@ -1,0 +1,66 @@
+<%@ Page Inherits="Job2GoRenvania.PersonRegistrierung" %>
+<html>
+<head><title>JOB 2 GO - Registrierung</title></head>
+<body>
+<form id="Form1" runat="server">
+<h1>Registrierung</h1>
+<asp:RadioButton id="rdbPerson" runat="server" GroupName="Rolle" Text="Person" Checked="True" AutoPostBack="True" CausesValidation="False" />
+<asp:RadioButton id="rdbFirma" runat="server" GroupName="Rolle" Text="Firma" AutoPostBack="True" CausesValidation="False" />
+<table>
+<tr><td colspan="3"><b>Person</b></td></tr>
+<tr><td><asp:Label id="lblUsernamen" runat="server">Username</asp:Label></td><td><asp:TextBox id="txtUsername" runat="server" /></td>
+<td><asp:RequiredFieldValidator id="RFVUsername" runat="server" ControlToValidate="txtUsername" ErrorMessage="Username fehlt.">*</asp:RequiredFieldValidator></td></tr>
+<tr><td><asp:Label id="lblPasswort" runat="server">Passwort</asp:Label></td><td><asp:TextBox id="txtPasswort" runat="server" TextMode="Password" /></td>
+<td><asp:RequiredFieldValidator id="RFVPasswort" runat="server" ControlToValidate="txtPasswort" ErrorMessage="Passwort fehlt.">*</asp:RequiredFieldValidator>
+<asp:RegularExpressionValidator id="CVPasswort" runat="server" ControlToValidate="txtPasswort" ValidationExpression="\S{4,}" ErrorMessage="Das Passwort braucht mindestens 4 Zeichen ohne Leerzeichen.">*</asp:RegularExpressionValidator>
+<asp:CompareValidator id="CVUsernamePasswort" runat="server" ControlToValidate="txtPasswort" ControlToCompare="txtUsername" Operator="NotEqual" ErrorMessage="Passwort und Username müssen verschieden sein.">*</asp:CompareValidator></td></tr>
+<tr><td><asp:Label id="lblPasswortBestätigung" runat="server">Passwort bestätigen</asp:Label></td><td><asp:TextBox id="txtPasswortBestätigung" runat="server" TextMode="Password" /></td>
+<td><asp:RequiredFieldValidator id="RFVPasswortBestätigung" runat="server" ControlToValidate="txtPasswortBestätigung" ErrorMessage="Passwortbestätigung fehlt.">*</asp:RequiredFieldValidator>
+<asp:CompareValidator id="CVPasswortBestätigung" runat="server" ControlToValidate="txtPasswortBestätigung" ControlToCompare="txtPasswort" ErrorMessage="Die Passwörter stimmen nicht überein.">*</asp:CompareValidator></td></tr>
+<tr><td><asp:Label id="lblVorname" runat="server">Vorname</asp:Label></td><td><asp:TextBox id="txtVorname" runat="server" /></td>
+<td><asp:RequiredFieldValidator id="RFVVorname" runat="server" ControlToValidate="txtVorname" ErrorMessage="Vorname fehlt.">*</asp:RequiredFieldValidator></td></tr>
+<tr><td><asp:Label id="lblNachname" runat="server">Nachname</asp:Label></td><td><asp:TextBox id="txtNachname" runat="server" /></td>
+<td><asp:RequiredFieldValidator id="RFVNachname" runat="server" ControlToValidate="txtNachname" ErrorMessage="Nachname fehlt.">*</asp:RequiredFieldValidator></td></tr>
+<tr><td><asp:Label id="lblGeschlecht" runat="server">Geschlecht</asp:Label></td>
+<td><asp:DropDownList id="ddlGeschlecht" runat="server"><asp:ListItem Value="-">Bitte wählen</asp:ListItem><asp:ListItem>männlich</asp:ListItem><asp:ListItem>weiblich</asp:ListItem></asp:DropDownList></td>
+<td><asp:CompareValidator id="CVGeschlecht" runat="server" ControlToValidate="ddlGeschlecht" ValueToCompare="-" Operator="NotEqual" ErrorMessage="Geschlecht wählen.">*</asp:CompareValidator></td></tr>
+<tr><td><asp:Label id="lblWohnadresse" runat="server">Wohnadresse</asp:Label></td><td><asp:TextBox id="txtWohnadresse" runat="server" /></td>
+<td><asp:RequiredFieldValidator id="RFVWohnadresse" runat="server" ControlToValidate="txtWohnadresse" ErrorMessage="Wohnadresse fehlt.">*</asp:RequiredFieldValidator></td></tr>
+<tr><td><asp:Label id="lblPLZ" runat="server">PLZ</asp:Label></td><td><asp:TextBox id="txtPLZ" runat="server" /></td>
+<td><asp:RequiredFieldValidator id="RFVPLZ" runat="server" ControlToValidate="txtPLZ" ErrorMessage="PLZ fehlt.">*</asp:RequiredFieldValidator>
+<asp:RegularExpressionValidator id="REVPLZZahl" runat="server" ControlToValidate="txtPLZ" ValidationExpression="\d{4,5}" ErrorMessage="Die PLZ ist eine Zahl.">*</asp:RegularExpressionValidator></td></tr>
+<tr><td><asp:Label id="lblOrt" runat="server">Ort</asp:Label></td><td><asp:TextBox id="txtOrt" runat="server" /></td>
+<td><asp:RequiredFieldValidator id="RFVOrt" runat="server" ControlToValidate="txtOrt" ErrorMessage="Ort fehlt.">*</asp:RequiredFieldValidator></td></tr>
+<tr><td><asp:Label id="lblGeburtsdatum" runat="server">Geburtsdatum (tt.mm.jjjj)</asp:Label></td><td><asp:TextBox id="txtGeburtsdatum" runat="server" /></td>
+<td><asp:RequiredFieldValidator id="RFVGeburtsdatum" runat="server" ControlToValidate="txtGeburtsdatum" ErrorMessage="Geburtsdatum fehlt.">*</asp:RequiredFieldValidator>
+<asp:RegularExpressionValidator id="REVGebDat" runat="server" ControlToValidate="txtGeburtsdatum" ValidationExpression="\d{2}\.\d{2}\.\d{4}" ErrorMessage="Geburtsdatum als tt.mm.jjjj.">*</asp:RegularExpressionValidator>
+<asp:RangeValidator id="RVDatum" runat="server" ControlToValidate="txtGeburtsdatum" Type="Date" ErrorMessage="Das Geburtsdatum liegt nicht zwischen 01.01.1900 und heute.">*</asp:RangeValidator></td></tr>
+<tr><td colspan="3"><b>Firma</b></td></tr>
+<tr><td><asp:Label id="lblUsernamenFirma" runat="server" Enabled="False">Username</asp:Label></td><td><asp:TextBox id="txtUsernameFirma" runat="server" Enabled="False" /></td>
+<td><asp:RequiredFieldValidator id="RFVUsernameFirma" runat="server" Enabled="False" ControlToValidate="txtUsernameFirma" ErrorMessage="Username fehlt.">*</asp:RequiredFieldValidator></td></tr>
+<tr><td><asp:Label id="lblPasswortFirma" runat="server" Enabled="False">Passwort</asp:Label></td><td><asp:TextBox id="txtPasswortFirma" runat="server" TextMode="Password" Enabled="False" /></td>
+<td><asp:RequiredFieldValidator id="RFVPasswortFirma" runat="server" Enabled="False" ControlToValidate="txtPasswortFirma" ErrorMessage="Passwort fehlt.">*</asp:RequiredFieldValidator>
+<asp:RegularExpressionValidator id="REVPasswortFirma" runat="server" Enabled="False" ControlToValidate="txtPasswortFirma" ValidationExpression="\S{4,}" ErrorMessage="Das Passwort braucht mindestens 4 Zeichen ohne Leerzeichen.">*</asp:RegularExpressionValidator>
+<asp:CompareValidator id="CVUsernamePasswortFirma" runat="server" Enabled="False" ControlToValidate="txtPasswortFirma" ControlToCompare="txtUsernameFirma" Operator="NotEqual" ErrorMessage="Passwort und Username müssen verschieden sein.">*</asp:CompareValidator></td></tr>
+<tr><td><asp:Label id="lblPasswortBestätigungFirma" runat="server" Enabled="False">Passwort bestätigen</asp:Label></td><td><asp:TextBox id="txtPasswortBestätigungFirma" runat="server" TextMode="Password" Enabled="False" /></td>
+<td><asp:RequiredFieldValidator id="RFVPasswortBestätigungFirma" runat="server" Enabled="False" ControlToValidate="txtPasswortBestätigungFirma" ErrorMessage="Passwortbestätigung fehlt.">*</asp:RequiredFieldValidator>
+<asp:CompareValidator id="CVPasswortBestätigungFirma" runat="server" Enabled="False" ControlToValidate="txtPasswortBestätigungFirma" ControlToCompare="txtPasswortFirma" ErrorMessage="Die Passwörter stimmen nicht überein.">*</asp:CompareValidator></td></tr>
+<tr><td><asp:Label id="lblFirmenname" runat="server" Enabled="False">Firmenname</asp:Label></td><td><asp:TextBox id="txtFirmenname" runat="server" Enabled="False" /></td>
+<td><asp:RequiredFieldValidator id="RFVFirmenname" runat="server" Enabled="False" ControlToValidate="txtFirmenname" ErrorMessage="Firmenname fehlt.">*</asp:RequiredFieldValidator></td></tr>
+<tr><td><asp:Label id="lblFirmenadresse" runat="server" Enabled="False">Firmenadresse</asp:Label></td><td><asp:TextBox id="txtFirmenadresse" runat="server" Enabled="False" /></td>
+<td><asp:RequiredFieldValidator id="RFVFirmenadresse" runat="server" Enabled="False" ControlToValidate="txtFirmenadresse" ErrorMessage="Firmenadresse fehlt.">*</asp:RequiredFieldValidator></td></tr>
+<tr><td><asp:Label id="lblPLZFirma" runat="server" Enabled="False">PLZ</asp:Label></td><td><asp:TextBox id="txtPLZFirma" runat="server" Enabled="False" /></td>
+<td><asp:RequiredFieldValidator id="RFVPLZFirma" runat="server" Enabled="False" ControlToValidate="txtPLZFirma" ErrorMessage="PLZ fehlt.">*</asp:RequiredFieldValidator>
+<asp:RegularExpressionValidator id="REVPLZZahlFirma" runat="server" Enabled="False" ControlToValidate="txtPLZFirma" ValidationExpression="\d{4,5}" ErrorMessage="Die PLZ ist eine Zahl.">*</asp:RegularExpressionValidator></td></tr>
+<tr><td><asp:Label id="lblOrtFirma" runat="server" Enabled="False">Ort</asp:Label></td><td><asp:TextBox id="txtOrtFirma" runat="server" Enabled="False" /></td>
+<td><asp:RequiredFieldValidator id="RFVOrtFirma" runat="server" Enabled="False" ControlToValidate="txtOrtFirma" ErrorMessage="Ort fehlt.">*</asp:RequiredFieldValidator></td></tr>
+<tr><td><asp:Label id="lblFirmenbranche" runat="server" Enabled="False">Branche</asp:Label></td><td><asp:DropDownList id="ddlFirmenbranche" runat="server" Enabled="False" /></td>
+<td><asp:CompareValidator id="CVFirmenbranche" runat="server" Enabled="False" ControlToValidate="ddlFirmenbranche" Operator="DataTypeCheck" Type="Integer" ErrorMessage="Branche wählen.">*</asp:CompareValidator></td></tr>
+</table>
+<asp:Button id="btnRegistrieren" runat="server" Text="Registrieren" />
+<asp:Button id="btnWeiter" runat="server" Text="Weiter" Visible="False" CausesValidation="False" />
+<asp:Button id="btnAbbrechen" runat="server" Text="Abbrechen" CausesValidation="False" />
+<asp:ValidationSummary id="ValidationSummaryRegistrierung" runat="server" />
+</form>
+</body>
+</html>
