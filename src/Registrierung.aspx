@@ -1,6 +1,6 @@
 <%@ Page Inherits="Job2GoRenvania.PersonRegistrierung" %>
 <html>
-<head><title>JOB 2 GO - Registrierung</title></head>
+<head><meta charset="utf-8"><title>JOB 2 GO - Registrierung</title></head>
 <body>
 <form id="Form1" runat="server">
 <h1>Registrierung</h1>

@@ -1,6 +1,6 @@
 <%@ Page Inherits="Job2GoRenvania.Start" %>
 <html>
-<head><title>JOB 2 GO - Log In</title></head>
+<head><meta charset="utf-8"><title>JOB 2 GO - Log In</title></head>
 <body>
 <form id="Form1" runat="server">
   <asp:Panel id="Panel1" runat="server">

@@ -119,6 +119,7 @@ Public Class Browser
         If fields IsNot Nothing Then
             For Each p In fields.GetType().GetProperties()
                 values(p.Name) = CStr(p.GetValue(fields))
+                If values(p.Name) Is Nothing Then values.Remove(p.Name)
             Next
         End If
         values("__EVENTTARGET") = target
