@@ -18,6 +18,8 @@ Public Class FirmenDatenVerwalten
         'CODEGEN: Diese Methode wird vom Web Form-Designer benötigt.
         'Nehmen Sie keine Änderungen mit dem Code-Editor vor.
         InitializeComponent()
+        ' Mono's page compiler leaves out controls whose ID holds an upper-case umlaut.
+        lbtnÄnderungenSpeichern = FindControl("lbtnÄnderungenSpeichern")
     End Sub
 
 #End Region

@@ -68,6 +68,8 @@ Public Class Personenverwaltung
         'Das nachstehende Tag ist für den Web Form Designer erforderlich.
         'Dieser Methodenaufruf darf nicht mit dem Code-Editor bearbeitet werden.
         InitializeComponent()
+        ' Mono's page compiler leaves out controls whose ID holds an upper-case umlaut.
+        lbtnÄnderungenSpeichern = FindControl("lbtnÄnderungenSpeichern")
     End Sub
 
 #End Region

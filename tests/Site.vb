@@ -50,7 +50,9 @@ End Class
 ''' as a browser does (enabled fields only, checked radio buttons, selected options).
 ''' </summary>
 Public Class Browser
-    Private ReadOnly client As New HttpClient(New HttpClientHandler With {.CookieContainer = New CookieContainer})
+    ' Browsers read a Location header with umlauts as UTF-8.
+    Private ReadOnly client As New HttpClient(New SocketsHttpHandler With {.CookieContainer = New CookieContainer,
+                                              .ResponseHeaderEncodingSelector = Function(name, request) Text.Encoding.UTF8})
     Public Property Html As String
     Public Property Address As Uri
 
@@ -140,6 +142,14 @@ Public Class Browser
         PostBack("rdbFirma")
         Return Click("btnRegistrieren", New With {.txtUsernameFirma = user, .txtPasswortFirma = password, .txtPasswortBestätigungFirma = password, .txtFirmenname = firmenname,
                      .txtFirmenadresse = "Marktplatz 2", .txtPLZFirma = "80331", .txtOrtFirma = "München", .ddlFirmenbranche = branche})
+    End Function
+
+    ''' <summary>Adds a job offer (salary) or an internship (places) on the add-offer page.</summary>
+    Public Function AddOffer(text As String, Optional places As String = Nothing) As String
+        Open("FirmenAngeboteHinzufügen.aspx")
+        If places Is Nothing Then Return Click("lblHinzufügen", New With {.txtAngebotstext = text, .txtGehalt = "3000", .txtGültigVon = "01.01.2026", .txtGültigBis = "31.12.2027"})
+        PostBack("optPraktikumsplatz")
+        Return Click("lblHinzufügen", New With {.txtAngebotstext = text, .txtAnzahl = places, .txtGültigVon = "01.02.2026"})
     End Function
 
     ''' <summary>Logs in on Start.aspx as "rbtPerson" or "rbtFirma".</summary>

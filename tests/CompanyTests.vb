@@ -1,0 +1,86 @@
+Imports Xunit
+
+<Collection("Site")>
+Public Class CompanyTests
+    Private ReadOnly browser As New Browser
+    Private ReadOnly user As String = Site.NewName("firma")
+
+    Public Sub New(site As Site)
+        browser.RegisterCompany(user, "geheim1", "Alt GmbH")
+        browser.LogIn("rbtFirma", user, "geheim1")
+    End Sub
+
+    <Fact>
+    Public Sub StartPageGreetsAndCountsAddedOffers()
+        Assert.Contains(">" & user & "´s</span>", browser.Html)
+        Assert.Contains(">(0)      Ihrer Angebote sind<", browser.Html)
+        Assert.Contains("window.open('FirmenAngeboteHinzufügen.aspx'", browser.Link("Angebot hinzufügen"))
+        Assert.Contains("Jobangebot gespeichert", browser.AddOffer("Koch gesucht"))
+        Assert.Contains("Praktikumsangebot gespeichert", browser.AddOffer("Praktikum in der Küche", "2"))
+        Assert.Contains("Bewerbungstext maximal 1000 Zeichen", browser.AddOffer(New String("x"c, 1001)))
+        browser.Open("FirmenVerwaltung.aspx")
+        Assert.Contains(">(2)      Ihrer Angebote sind<", browser.Html)
+        Assert.Contains(">(0)      Bewerbungen für Jobangebote und<", browser.Html)
+    End Sub
+
+    <Fact>
+    Public Sub CompanyEditsItsData()
+        browser.Link("Verwalten")
+        Assert.Equal("/FirmenDatenVerwalten.aspx", browser.Address.AbsolutePath)
+        Assert.Contains("value=""Alt GmbH""", browser.Html)
+        Assert.Contains(">Handel</option>", browser.Html)
+        browser.PostBack("lbtnÄnderungenSpeichern", New With {.txtPasswortFirma = "neu12345", .txtPasswortBestätigungFirma = "neu12345", .txtFirmenname = "Neu AG", .txtOrtFirma = "Bonn", .ddlFirmenbranche = "3"})
+        Assert.Contains("Änderungen wurde gespeichert", browser.Html)
+        browser.Open("FirmenDatenVerwalten.aspx")
+        Assert.Contains("value=""Neu AG""", browser.Html)
+        Assert.Contains("value=""Bonn""", browser.Html)
+        browser.Link("Abbrechen")
+        Assert.Equal("/FirmenVerwaltung.aspx", browser.Address.AbsolutePath)
+        browser.LogIn("rbtFirma", user, "neu12345")
+        Assert.Equal("/FirmenVerwaltung.aspx", browser.Address.AbsolutePath)
+    End Sub
+
+    <Fact>
+    Public Sub CompanyPagesAndDeletesOffers()
+        For i = 1 To 6
+            browser.AddOffer("Stelle " & i)
+        Next
+        browser.AddOffer("Praktikum A", "1")
+        browser.Open("FirmenVerwaltung.aspx")
+        browser.Link("Angebote löschen")
+        Assert.Equal("/FirmenAngeboteLöschen.aspx", Uri.UnescapeDataString(browser.Address.AbsolutePath))
+        browser.PostBack("optJobangebot")
+        Assert.Contains(">Stelle 5</td>", browser.Html)
+        Assert.DoesNotContain(">Stelle 6</td>", browser.Html)
+        browser.Link("&gt;")
+        Assert.Contains(">Stelle 6</td>", browser.Html)
+        Assert.DoesNotContain(">Stelle 1</td>", browser.Html)
+        Dim id = Text.RegularExpressions.Regex.Match(browser.Html, "<td>(\d+)</td><td>Stelle 6</td>").Groups(1).Value
+        browser.Click(browser.RowButton(id))
+        Assert.Contains("Jobangebot wurde gelöscht", browser.Html)
+        Assert.Contains(">Stelle 1</td>", browser.Html)
+        Assert.DoesNotContain("Stelle 6", browser.Html)
+        browser.PostBack("optPraktikumsplatz")
+        browser.Click(browser.RowButton(Text.RegularExpressions.Regex.Match(browser.Html, "<td>(\d+)</td><td>Praktikum A</td>").Groups(1).Value))
+        Assert.Contains("Praktikumsangebot wurde gelöscht", browser.Html)
+        Assert.Contains("Keine Praktikumsangebot vorhanden", browser.Html)
+        browser.Open("FirmenVerwaltung.aspx")
+        Assert.Contains(">(5)      Ihrer Angebote sind<", browser.Html)
+    End Sub
+
+    <Fact>
+    Public Sub EmptyOfferListAlerts()
+        browser.Open("FirmenAngeboteLöschen.aspx")
+        Assert.Contains("Keine Jobangebot vorhanden", browser.PostBack("optJobangebot"))
+        Assert.DoesNotContain("id=""dgrAngebote""", browser.Html)
+        browser.Link("Abbrechen")
+        Assert.Equal("/FirmenVerwaltung.aspx", browser.Address.AbsolutePath)
+    End Sub
+
+    <Fact>
+    Public Sub CompanyLogsOut()
+        browser.Link("Beenden")
+        Assert.Equal("/Start.aspx", browser.Address.AbsolutePath)
+        Assert.Contains(">(0)      Ihrer Angebote sind<", browser.Open("FirmenVerwaltung.aspx"))
+    End Sub
+End Class
