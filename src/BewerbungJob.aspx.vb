@@ -70,9 +70,9 @@ Public Class BewerbungJob
     End Sub
 
     Private Sub btnSpeichern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSpeichern.Click
-        ' The check rejects 1000 characters or more, so the longest text it accepts is 999
+        ' The check rejects more than 1000 characters, so the longest text it accepts is 1000
         ' characters.
-        If txtBewerbungstext.Text.Length >= 1000 Then
+        If txtBewerbungstext.Text.Length > 1000 Then
             Response.Write("<script>alert('Bewerbungstext maximal 1000 Zeichen!');</script>")
             Exit Sub
         End If
