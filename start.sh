@@ -6,7 +6,7 @@ set -eu
 root=$(cd "$(dirname "$0")" && pwd)
 db=$(realpath -m "${1:-$root/data/Job2GoRenvania.db}")
 run=$(mktemp -d)
-[ -f "$root/src/bin/Job2GoRenvania.dll" ] && [ -f "$root/stubs/bin/SqlServerStandIn.dll" ] || dotnet build "$root/Job2GoRenvania.sln" -v q
+[ -f "$root/src/bin/Job2GoRenvania.dll" ] && [ -f "$root/stubs/bin/SqlServerStandIn.dll" ] || dotnet build "$root/Job2GoRenvania.slnx" -v q
 mkdir -p "$(dirname "$db")"
 sed "s#RUN#$run#g; s#SITE#$root/src#g" "$root/nginx.conf" > "$run/nginx.conf"
 trap 'kill $(jobs -p) 2>/dev/null; wait; rm -rf "$run"' EXIT
