@@ -19,12 +19,7 @@ Public Class ApplicationTests
         company.AddOffer("Job " & token)
         company.AddOffer("Praktikum " & token, "2")
         For Each type In {"optJobangebot", "optPraktikumsplatz"}
-            person.Open("PersonenAngebotSuche.aspx")
-            If type <> "optJobangebot" Then person.PostBack(type)
-            person.PostBack("lbtnSuchen", New With {.txtSuchtext = token})
-            person.Click(Regex.Match(person.Html, "name=""(dgrAngebote\$[^""]+)""").Groups(1).Value)
-            person.Open("Bewerbung.aspx")
-            person.Click("btnSpeichern", New With {.txtBewerbungstext = "Bewerbung auf " & type & " " & token})
+            person.Apply(type, token, "Bewerbung auf " & type & " " & token)
         Next
     End Sub
 

@@ -25,28 +25,17 @@ Public Class PersonTests
         Next
     End Sub
 
-    ''' <summary>Searches on PersonenAngebotSuche.aspx; returns the company names listed.</summary>
+    ''' <summary>Searches offers; returns the company names listed.</summary>
     Private Function Search(type As String, text As String, branche As String) As String()
-        browser.Open("PersonenAngebotSuche.aspx")
-        If type <> "optJobangebot" Then browser.PostBack(type)
-        browser.PostBack("lbtnSuchen", New With {.txtSuchtext = text, .lbBranche = branche})
+        browser.SearchOffers(type, text, branche)
         Return Regex.Matches(browser.Html, "\.\.\.</td><td>([^<]*)</td>").Select(Function(m) m.Groups(1).Value).ToArray()
-    End Function
-
-    ''' <summary>Opens the offer in the search grid's first row and applies to it with this text.</summary>
-    Private Function Apply(type As String, text As String) As String
-        Search(type, token, "Alle")
-        browser.Click(Regex.Match(browser.Html, "name=""(dgrAngebote\$[^""]+)""").Groups(1).Value)
-        browser.Open("AngebotSehen.aspx")
-        browser.Open("Bewerbung.aspx")
-        Return browser.Click("btnSpeichern", New With {.txtBewerbungstext = text})
     End Function
 
     <Fact>
     Public Sub StartPageCountsOffersAndApplications()
         Dim total = CInt(Regex.Match(browser.Html, ">\((\d+)\)      Angeboten Gesamt.<").Groups(1).Value)
         CompanyOffers("Zähl GmbH", "1", 1, 1)
-        Apply("optJobangebot", "Ich bewerbe mich.")
+        browser.Apply("optJobangebot", token, "Ich bewerbe mich.")
         browser.Open("Personenverwaltung.aspx")
         Assert.Contains(">(" & (total + 2) & ")      Angeboten Gesamt.<", browser.Html)
         Assert.Contains(">(1)      Bewerbungen für Jobangebote und<", browser.Html)
@@ -111,7 +100,7 @@ Public Class PersonTests
     <InlineData("optPraktikumsplatz", "Praktikumsbewerbung gespeichert", "dieses Praktikumsangebot")>
     Public Sub PersonViewsOfferAndAppliesOnce(type As String, saved As String, already As String)
         CompanyOffers("Bewerb " & token, "3", 1, 1)
-        Search(type, token, "Alle")
+        browser.SearchOffers(type, token)
         Assert.Contains("document.open('AngebotSehen.aspx'", browser.Click(Regex.Match(browser.Html, "name=""(dgrAngebote\$[^""]+)""").Groups(1).Value))
         Assert.Contains(">Bewerb " & token & "</td>", browser.Open("AngebotSehen.aspx"))
         Assert.Contains(If(type = "optJobangebot", "Job ", "Praktikum ") & token & " 1</td>", browser.Html)
@@ -127,12 +116,9 @@ Public Class PersonTests
     Public Sub PersonPagesAndDeletesApplications()
         CompanyOffers("Lösch " & token, "1", 6, 1)
         For i = 1 To 6
-            Search("optJobangebot", token & " " & i, "Alle")
-            browser.Click(Regex.Match(browser.Html, "name=""(dgrAngebote\$[^""]+)""").Groups(1).Value)
-            browser.Open("Bewerbung.aspx")
-            browser.Click("btnSpeichern", New With {.txtBewerbungstext = "Bewerbung " & i & " " & token})
+            browser.Apply("optJobangebot", token & " " & i, "Bewerbung " & i & " " & token)
         Next
-        Apply("optPraktikumsplatz", "Praktikum bitte " & token)
+        browser.Apply("optPraktikumsplatz", token, "Praktikum bitte " & token)
         browser.Open("Personenverwaltung.aspx")
         browser.Link("Bewerbung löschen")
         Assert.Equal("/BewerbungLöschen.aspx", Uri.UnescapeDataString(browser.Address.AbsolutePath))

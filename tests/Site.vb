@@ -152,6 +152,21 @@ Public Class Browser
         Return Click("lblHinzufügen", New With {.txtAngebotstext = text, .txtAnzahl = places, .txtGültigVon = "01.02.2026"})
     End Function
 
+    ''' <summary>Searches offers of this type ("optJobangebot" or "optPraktikumsplatz") on PersonenAngebotSuche.aspx.</summary>
+    Public Function SearchOffers(type As String, text As String, Optional branche As String = "Alle") As String
+        Open("PersonenAngebotSuche.aspx")
+        If type <> "optJobangebot" Then PostBack(type)
+        Return PostBack("lbtnSuchen", New With {.txtSuchtext = text, .lbBranche = branche})
+    End Function
+
+    ''' <summary>Shows the first offer found and applies to it with this text.</summary>
+    Public Function Apply(type As String, search As String, text As String) As String
+        SearchOffers(type, search)
+        Click(Regex.Match(Html, "name=""(dgrAngebote\$[^""]+)""").Groups(1).Value)
+        Open("Bewerbung.aspx")
+        Return Click("btnSpeichern", New With {.txtBewerbungstext = text})
+    End Function
+
     ''' <summary>Logs in on Start.aspx as "rbtPerson" or "rbtFirma".</summary>
     Public Function LogIn(role As String, user As String, password As String) As String
         Open("Start.aspx")
