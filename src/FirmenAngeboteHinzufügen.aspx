@@ -1,4 +1,5 @@
-<%@ Page Inherits="Job2GoRenvania.FirmenJobangebote" %>
+<%@ Page Inherits="Job2GoRenvania.FirmenJobangebote" ClientTarget="downlevel" %>
+<%-- downlevel: with client validation Mono posts this page's name URL-encoded in __PREVIOUSPAGE, takes the post for a cross-page one and runs no handler --%>
 <html>
 <head><meta charset="utf-8"><title>JOB 2 GO - Angebot hinzufügen</title></head>
 <body>
