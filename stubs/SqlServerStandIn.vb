@@ -37,7 +37,10 @@ Module SqlServerStandIn
         Loop
     End Sub
 
-    ''' <summary>Rewrites the T-SQL that SQLite lacks.</summary>
+    ''' <summary>
+    ''' Rewrites the T-SQL that SQLite lacks. CONVERT style 104 keeps the value as it is: the date
+    ''' columns already hold dd.mm.yyyy text.
+    ''' </summary>
     Function Translate(sql As String) As String
         sql = Regex.Replace(sql, "convert\s*\(\s*varchar\s*\(\s*\d+\s*\)\s*,\s*([^,()]+?)\s*,\s*\(?\s*104\s*\)?\s*\)", "$1", RegexOptions.IgnoreCase)
         sql = Regex.Replace(sql, "\bleft\s*\(\s*([^,()]+?)\s*,\s*(\d+)\s*\)", "substr($1, 1, $2)", RegexOptions.IgnoreCase)
