@@ -9,6 +9,7 @@
 <asp:RadioButton id="optPraktikumsplatz" runat="server" GroupName="Angebot" Text="Praktikumsangebote" AutoPostBack="True" />
 <asp:DataGrid id="dgrAngebote" runat="server" AllowPaging="True" PageSize="5">
   <Columns><asp:ButtonColumn CommandName="Show" Text="Löschen" ButtonType="PushButton" /></Columns>
+  <PagerStyle Mode="NumericPages" />
 </asp:DataGrid>
 <p><asp:LinkButton id="lbtnAbbrechen" runat="server">Abbrechen</asp:LinkButton></p>
 </form>

@@ -42,7 +42,7 @@ Public Class CompanyTests
 
     <Fact>
     Public Sub CompanyPagesAndDeletesOffers()
-        For i = 1 To 6
+        For i = 1 To 12
             browser.AddOffer("Stelle " & i)
         Next
         browser.AddOffer("Praktikum A", "1")
@@ -52,20 +52,27 @@ Public Class CompanyTests
         browser.PostBack("optJobangebot")
         Assert.Contains(">Stelle 5</td>", browser.Html)
         Assert.DoesNotContain(">Stelle 6</td>", browser.Html)
-        browser.Link("&gt;")
+        browser.Link("3")
+        Assert.Contains(">Stelle 12</td>", browser.Html)
+        Assert.DoesNotContain(">Stelle 10</td>", browser.Html)
+        browser.Link("2")
         Assert.Contains(">Stelle 6</td>", browser.Html)
-        Assert.DoesNotContain(">Stelle 1</td>", browser.Html)
-        Dim id = Text.RegularExpressions.Regex.Match(browser.Html, "<td>(\d+)</td><td>Stelle 6</td>").Groups(1).Value
+        Assert.DoesNotContain(">Stelle 11</td>", browser.Html)
+        browser.Link("1")
+        Assert.Contains(">Stelle 1</td>", browser.Html)
+        Assert.DoesNotContain(">Stelle 6</td>", browser.Html)
+        browser.Link("3")
+        Dim id = Text.RegularExpressions.Regex.Match(browser.Html, "<td>(\d+)</td><td>Stelle 12</td>").Groups(1).Value
         browser.Click(browser.RowButton(id))
         Assert.Contains("Jobangebot wurde gelöscht", browser.Html)
         Assert.Contains(">Stelle 1</td>", browser.Html)
-        Assert.DoesNotContain("Stelle 6", browser.Html)
+        Assert.DoesNotContain("Stelle 12", browser.Html)
         browser.PostBack("optPraktikumsplatz")
         browser.Click(browser.RowButton(Text.RegularExpressions.Regex.Match(browser.Html, "<td>(\d+)</td><td>Praktikum A</td>").Groups(1).Value))
         Assert.Contains("Praktikumsangebot wurde gelöscht", browser.Html)
         Assert.Contains("Keine Praktikumsangebot vorhanden", browser.Html)
         browser.Open("FirmenVerwaltung.aspx")
-        Assert.Contains(">(5)      Ihrer Angebote sind<", browser.Html)
+        Assert.Contains(">(11)      Ihrer Angebote sind<", browser.Html)
     End Sub
 
     <Fact>
