@@ -1,5 +1,4 @@
-<%@ Page Inherits="Job2GoRenvania.FirmenJobangebote" ClientTarget="downlevel" %>
-<%-- downlevel: with client validation Mono posts this page's name URL-encoded in __PREVIOUSPAGE, takes the post for a cross-page one and runs no handler --%>
+<%@ Page Inherits="Job2GoRenvania.FirmenJobangebote" %>
 <html>
 <head><meta charset="utf-8"><title>JOB 2 GO - Angebot hinzufügen</title></head>
 <body>
@@ -24,5 +23,7 @@
 <asp:Button id="lblHinzufügen" runat="server" Text="Hinzufügen" />
 <asp:ValidationSummary id="ValidationSummary1" runat="server" />
 </form>
+<%-- Mono writes this page's path URL-encoded into __PREVIOUSPAGE and compares it with the decoded path on postback, so the post would count as a cross-page one and run no handler; decoded here, it stays this page's own. --%>
+<script>var previous = document.getElementById("__PREVIOUSPAGE"); if (previous) previous.value = decodeURI(previous.value);</script>
 </body>
 </html>

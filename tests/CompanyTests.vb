@@ -15,6 +15,7 @@ Public Class CompanyTests
         Assert.Contains(">" & user & "´s</span>", browser.Html)
         Assert.Contains(">(0)      Ihrer Angebote sind<", browser.Html)
         Assert.Contains("window.open('FirmenAngeboteHinzufügen.aspx'", browser.Link("Angebot hinzufügen"))
+        Assert.Contains("RFVAngebotsTextPraktikum.evaluationfunction = ""RequiredFieldValidatorEvaluateIsValid""", browser.Open("FirmenAngeboteHinzufügen.aspx"))
         Assert.Contains("Jobangebot gespeichert", browser.AddOffer("Koch gesucht"))
         Assert.Contains("Praktikumsangebot gespeichert", browser.AddOffer("Praktikum in der Küche", "2"))
         Assert.Contains("Bewerbungstext maximal 1000 Zeichen", browser.AddOffer(New String("x"c, 1001)))

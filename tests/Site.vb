@@ -56,6 +56,11 @@ Public Class Browser
     Public Property Html As String
     Public Property Address As Uri
 
+    ''' <summary>Pages render their client-side validation for a browser's user agent only.</summary>
+    Public Sub New()
+        client.DefaultRequestHeaders.UserAgent.ParseAdd("Mozilla/5.0 (X11; Linux x86_64) AppleWebKit/537.36 (KHTML, like Gecko) Chrome/156.0.0.0 Safari/537.36")
+    End Sub
+
     Public Function Open(page As String) As String
         Return Load(client.GetAsync(New Uri(New Uri(Site.Url), page)).Result)
     End Function
@@ -124,6 +129,8 @@ Public Class Browser
                 If values(p.Name) Is Nothing Then values.Remove(p.Name)
             Next
         End If
+        ' A browser runs the page's script that decodes __PREVIOUSPAGE before the form is posted.
+        If values.ContainsKey("__PREVIOUSPAGE") AndAlso Html.Contains("decodeURI(previous.value)") Then values("__PREVIOUSPAGE") = Uri.UnescapeDataString(values("__PREVIOUSPAGE"))
         values("__EVENTTARGET") = target
         values("__EVENTARGUMENT") = ""
         If button IsNot Nothing Then values(button) = buttonValue
