@@ -3,13 +3,6 @@
 ' Usage: SqlServerStandIn <database file> <schema file>
 ' The database file is created from the schema when it is missing. Only the T-SQL that the site
 ' uses and SQLite lacks is translated: CONVERT(varchar(n), x, (104)), LEFT(x, n) and IDENTITY.
-Imports System.IO
-Imports System.Net
-Imports System.Net.Sockets
-Imports System.Text
-Imports System.Text.RegularExpressions
-Imports System.Threading
-Imports Microsoft.Data.Sqlite
 
 Module SqlServerStandIn
     Const PacketSize As Integer = 4096

@@ -1,5 +1,3 @@
-Imports Xunit
-
 <Collection("Site")>
 Public Class AccountTests
     Private ReadOnly browser As New Browser

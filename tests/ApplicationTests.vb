@@ -1,6 +1,3 @@
-Imports System.Text.RegularExpressions
-Imports Xunit
-
 <Collection("Site")>
 Public Class ApplicationTests
     Private ReadOnly company As New Browser

@@ -1,5 +1,3 @@
-Imports Xunit
-
 <Collection("Site")>
 Public Class CompanyTests
     Private ReadOnly browser As New Browser
@@ -63,13 +61,13 @@ Public Class CompanyTests
         Assert.Contains(">Stelle 1</td>", browser.Html)
         Assert.DoesNotContain(">Stelle 6</td>", browser.Html)
         browser.Link("3")
-        Dim id = Text.RegularExpressions.Regex.Match(browser.Html, "<td>(\d+)</td><td>Stelle 12</td>").Groups(1).Value
+        Dim id = Regex.Match(browser.Html, "<td>(\d+)</td><td>Stelle 12</td>").Groups(1).Value
         browser.Click(browser.RowButton(id))
         Assert.Contains("Jobangebot wurde gelöscht", browser.Html)
         Assert.Contains(">Stelle 1</td>", browser.Html)
         Assert.DoesNotContain("Stelle 12", browser.Html)
         browser.PostBack("optPraktikumsplatz")
-        browser.Click(browser.RowButton(Text.RegularExpressions.Regex.Match(browser.Html, "<td>(\d+)</td><td>Praktikum A</td>").Groups(1).Value))
+        browser.Click(browser.RowButton(Regex.Match(browser.Html, "<td>(\d+)</td><td>Praktikum A</td>").Groups(1).Value))
         Assert.Contains("Praktikumsangebot wurde gelöscht", browser.Html)
         Assert.Contains("Keine Praktikumsangebot vorhanden", browser.Html)
         browser.Open("FirmenVerwaltung.aspx")

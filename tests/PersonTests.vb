@@ -1,6 +1,3 @@
-Imports System.Text.RegularExpressions
-Imports Xunit
-
 <Collection("Site")>
 Public Class PersonTests
     Private ReadOnly browser As New Browser

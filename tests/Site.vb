@@ -1,10 +1,3 @@
-Imports System.Diagnostics
-Imports System.IO
-Imports System.Net
-Imports System.Net.Http
-Imports System.Text.RegularExpressions
-Imports Xunit
-
 ''' <summary>Starts the site with start.sh on a fresh database and stops it afterwards.</summary>
 Public Class Site
     Implements IDisposable
