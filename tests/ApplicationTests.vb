@@ -53,7 +53,7 @@ Public Class ApplicationTests
         ApplyToBoth()
         company.Open("FirmenAngeboteLöschen.aspx")
         company.PostBack("optJobangebot")
-        company.Click(company.RowButton(Regex.Match(company.Html, "<td>(\d+)</td><td>Job " & token & "</td>").Groups(1).Value))
+        company.Click(company.RowButton("Job " & token))
         Assert.Contains("Die Bewerbungen zu diesen Angebot wurden deaktiviert", company.Html)
         Assert.Contains("Jobangebot wurde gelöscht", company.Html)
         Assert.Contains("Keine Jobbewerbung vorhanden", person.Open("BewerbungLöschen.aspx"))

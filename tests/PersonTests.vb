@@ -25,6 +25,11 @@ Public Class PersonTests
     ''' <summary>Searches offers; returns the company names listed.</summary>
     Private Function Search(type As String, text As String, branche As String) As String()
         browser.SearchOffers(type, text, branche)
+        Return Listed()
+    End Function
+
+    ''' <summary>The company names the result grid lists.</summary>
+    Private Function Listed() As String()
         Return Regex.Matches(browser.Html, "\.\.\.</td><td>([^<]*)</td>").Select(Function(m) m.Groups(1).Value).ToArray()
     End Function
 
@@ -89,7 +94,7 @@ Public Class PersonTests
         CompanyOffers("Viele " & token, "2", 6)
         Assert.Equal(5, Search("optJobangebot", token, "Alle").Length)
         browser.Link("&gt;")
-        Assert.Equal({"Viele " & token}, Regex.Matches(browser.Html, "\.\.\.</td><td>([^<]*)</td>").Select(Function(m) m.Groups(1).Value).ToArray())
+        Assert.Equal({"Viele " & token}, Listed())
     End Sub
 
     <Theory>
@@ -124,13 +129,12 @@ Public Class PersonTests
         Assert.Contains(">Bewerbung 6 " & token & "</td>", browser.Html)
         Assert.DoesNotContain(">Bewerbung 1 ", browser.Html)
         browser.Link("&lt;")
-        Dim nr = Regex.Match(browser.Html, "<td>(\d+)</td><td>Bewerbung 1 ").Groups(1).Value
-        Assert.Contains("Bewerbung wurde gelöscht", browser.Click(browser.RowButton(nr)))
+        Assert.Contains("Bewerbung wurde gelöscht", browser.Click(browser.RowButton("Bewerbung 1 " & token)))
         Assert.DoesNotContain("Bewerbung 1 ", browser.Html)
         Assert.Contains(">Bewerbung 6 " & token & "</td>", browser.Html)
         browser.PostBack("optPraktikumsplatz")
         Assert.Contains(">Praktikum bitte " & token & "</td>", browser.Html)
-        browser.Click(browser.RowButton(Regex.Match(browser.Html, "<td>(\d+)</td><td>Praktikum bitte ").Groups(1).Value))
+        browser.Click(browser.RowButton("Praktikum bitte " & token))
         Assert.Contains("Keine Praktikumsbewerbung vorhanden", browser.Html)
         browser.Link("Abbrechen")
         Assert.Contains(">(5)      Bewerbungen für Jobangebote und<", browser.Html)
