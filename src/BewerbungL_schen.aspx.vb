@@ -103,7 +103,9 @@ Public Class BewerbungLöschen
             ' the logged-in person's applications.
             If DBCommand.AktionsAbfrage("delete from tblBewerbungen Where ID = '" & CInt(e.Item.Cells(1).Text) & "' and personenID = '" & CInt(Session("PersonID")) & "' ") = True Then
                 Response.Write("<script>alert('Bewerbung wurde gelöscht.')</script>")
-                ' Reruns the query so the deleted row disappears from the grid.
+                ' Reruns the query so the deleted row disappears from the grid; a page that the
+                ' deleted row leaves empty gives way to the one before it.
+                If dgrBewerbungen.Items.Count = 1 And dgrBewerbungen.CurrentPageIndex > 0 Then dgrBewerbungen.CurrentPageIndex -= 1
                 fillDataGrid()
             Else
                 Response.Write("<script>alert('Löschen fehlgeschlagen.Bitte nochmal versuchen.')</script>")

@@ -10,10 +10,20 @@ Public Class DBCommand
                 text = ""
                 Return text
         End Select
+        Return text
+    End Function
+
+    ''' <summary>
+    ''' What the passwort columns hold instead of the password: PBKDF2 (SHA-256) salted with the
+    ''' username, lower-cased as the server compares usernames without regard to case.
+    ''' </summary>
+    Shared Function PasswortHash(ByVal username As String, ByVal passwort As String) As String
+        Using pbkdf2 As New System.Security.Cryptography.Rfc2898DeriveBytes(passwort, System.Text.Encoding.UTF8.GetBytes("Job2GoRenvania:" & username.ToLowerInvariant()), 100000, System.Security.Cryptography.HashAlgorithmName.SHA256)
+            Return Convert.ToBase64String(pbkdf2.GetBytes(32))
+        End Using
     End Function
     ''' <summary>
-    ''' Any error in the query returns Nothing instead of throwing, so callers must allow for a
-    ''' missing table.
+    ''' Any error in the query returns an empty table instead of throwing, so callers see no rows.
     ''' </summary>
     Shared Function Abfrage(ByVal SelectString As String) As DataTable
         ' SQL-Verbindung
@@ -38,8 +48,8 @@ Public Class DBCommand
             myConnection.Close()
         End Try
 
-        ' The table exists only if Fill succeeded.
-        Return objDataSet.Tables("ergebnis")
+        ' The table exists only if Fill succeeded; otherwise an empty one is returned.
+        Return If(objDataSet.Tables("ergebnis"), New DataTable("ergebnis"))
     End Function
 
     ''' <summary>
@@ -65,7 +75,7 @@ Public Class DBCommand
             myTransaction.Commit()
 
         Catch ex As Exception
-            myTransaction.Rollback()
+            If Not myTransaction Is Nothing Then myTransaction.Rollback()
             flag = False
         Finally
             ' SQL-Verbindung schließen

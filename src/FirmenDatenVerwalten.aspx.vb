@@ -28,13 +28,14 @@ Public Class FirmenDatenVerwalten
         'Put user code to initialize the page here
 
         If Page.IsPostBack = False Then
-            Dim FirmenDetailAbfrage As DataTable = Abfrage("SELECT username,firmenname,firmenadresse,PLZ,ort FROM tblFirmen  Where tblFirmen.ID =  '" & CInt(Session("Firmaid")) & "'")
-
-            txtUsernameFirma.Text = CStr(FirmenDetailAbfrage.Rows(0)(0))
-            txtFirmenname.Text = CStr(FirmenDetailAbfrage.Rows(0)(1))
-            txtFirmenadresse.Text = CStr(FirmenDetailAbfrage.Rows(0)(2))
-            txtPLZFirma.Text = CStr(FirmenDetailAbfrage.Rows(0)(3))
-            txtOrtFirma.Text = CStr(FirmenDetailAbfrage.Rows(0)(4))
+            Dim FirmenDetailAbfrage As DataTable = Abfrage("SELECT username,firmenname,firmenadresse,PLZ,ort,firmenbranchenID FROM tblFirmen  Where tblFirmen.ID =  '" & CInt(Session("Firmaid")) & "'")
+            If FirmenDetailAbfrage.Rows.Count > 0 Then
+                txtUsernameFirma.Text = CStr(FirmenDetailAbfrage.Rows(0)(0))
+                txtFirmenname.Text = CStr(FirmenDetailAbfrage.Rows(0)(1))
+                txtFirmenadresse.Text = CStr(FirmenDetailAbfrage.Rows(0)(2))
+                txtPLZFirma.Text = CStr(FirmenDetailAbfrage.Rows(0)(3))
+                txtOrtFirma.Text = CStr(FirmenDetailAbfrage.Rows(0)(4))
+            End If
 
 
             Dim Firmenbranchen As DataTable = Abfrage("Select * from tblFirmenbranchen")
@@ -53,11 +54,13 @@ Public Class FirmenDatenVerwalten
                 ddlFirmenbranche.Items.Add(newListItemFB)
 
             Next
+            If FirmenDetailAbfrage.Rows.Count > 0 Then ddlFirmenbranche.SelectedValue = CStr(FirmenDetailAbfrage.Rows(0)(5))
         End If
     End Sub
 
     Private Sub lbtnÄnderungenSpeichern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbtnÄnderungenSpeichern.Click
-        If AktionsAbfrage("update tblFirmen set passwort = '" & Replace(txtPasswortFirma.Text, "'", "''") & "', firmenname = '" & Replace(txtFirmenname.Text, "'", "''") & "', firmenadresse = '" & Replace(txtFirmenadresse.Text, "'", "''") & "', PLZ = '" & CInt(txtPLZFirma.Text) & "', ort = '" & Replace(txtOrtFirma.Text, "'", "''") & "', firmenbranchenID = '" & Replace(ddlFirmenbranche.SelectedValue, "'", "''") & "' Where tblFirmen.ID =  '" & CInt(Session("FirmaID")) & "' ") = True Then
+        If Not Page.IsValid Then Exit Sub
+        If AktionsAbfrage("update tblFirmen set passwort = '" & PasswortHash(txtUsernameFirma.Text, txtPasswortFirma.Text) & "', firmenname = '" & Replace(txtFirmenname.Text, "'", "''") & "', firmenadresse = '" & Replace(txtFirmenadresse.Text, "'", "''") & "', PLZ = '" & Replace(txtPLZFirma.Text, "'", "''") & "', ort = '" & Replace(txtOrtFirma.Text, "'", "''") & "', firmenbranchenID = '" & Replace(ddlFirmenbranche.SelectedValue, "'", "''") & "' Where tblFirmen.ID =  '" & CInt(Session("FirmaID")) & "' ") = True Then
             'Meldung wenn Daten verändert wurden.
             Response.Write("<script>alert('Änderungen wurde gespeichert.')</script>")
             lbtnÄnderungenSpeichern.Visible = False

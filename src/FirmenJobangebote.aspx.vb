@@ -118,7 +118,7 @@ Public Class FirmenJobangebote
             End If
 
             'Insert jobangebote
-            Dim sqlstr As String = "Insert into tblJobangebote (firmenID,angebotsText,gehalt,gültig_von,gültig_bis) values ('" & CInt(Session.Item("FirmaID")) & "' ,'" & txtAngebotstext.Text.Replace("'", "''") & "','" & gehalt.Replace("'", "''") & "', '" & von.Replace("'", "''") & "' , '" & bis.Replace("'", "''") & "' )"
+            Dim sqlstr As String = "Insert into tblJobangebote (firmenID,angebotsText,gehalt,gültig_von,gültig_bis) values ('" & CInt(Session.Item("FirmaID")) & "' ,'" & txtAngebotstext.Text.Replace("'", "''") & "',NULLIF('" & gehalt.Replace("'", "''") & "', '<NULL>'), NULLIF('" & von.Replace("'", "''") & "', '<NULL>') , NULLIF('" & bis.Replace("'", "''") & "', '<NULL>') )"
 
 
             If DBCommand.AktionsAbfrage(sqlstr) = True Then
@@ -150,7 +150,7 @@ Public Class FirmenJobangebote
                 bis = txtGültigBis.Text
             End If
 
-            Dim sqlstr As String = "Insert into tblPraktikumsangebote (firmenID,angebotsText,anzahlPraktikumspl,gültig_von,gültig_bis) values ('" & CStr(Session.Item("FirmaID")) & "',  '" & txtAngebotstext.Text.Replace("'", "''") & "' ,'" & anzahl.Replace("'", "''") & "', '" & von.Replace("'", "''") & "' ,'" & bis.Replace("'", "''") & "') "
+            Dim sqlstr As String = "Insert into tblPraktikumsangebote (firmenID,angebotsText,anzahlPraktikumspl,gültig_von,gültig_bis) values ('" & CStr(Session.Item("FirmaID")) & "',  '" & txtAngebotstext.Text.Replace("'", "''") & "' ,'" & anzahl.Replace("'", "''") & "', NULLIF('" & von.Replace("'", "''") & "', '<NULL>') ,NULLIF('" & bis.Replace("'", "''") & "', '<NULL>')) "
 
 
             If DBCommand.AktionsAbfrage(sqlstr) = True Then

@@ -196,6 +196,7 @@ Partial Class PersonRegistrierung
     End Function
 
     Private Sub btnRegistrieren_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRegistrieren.Click
+        If Not Page.IsValid Then Exit Sub
         'Abfrage
         'Überprüfen, ob Username bereits vorhanden ist.
         If rdbFirma.Checked = True Then
@@ -203,7 +204,7 @@ Partial Class PersonRegistrierung
             If dt.Rows.Count = 0 Then
                 'Input eintragen
                 Dim erfolgreich As Boolean
-                erfolgreich = DBCommand.AktionsAbfrage("Insert into tblFirmen (firmenbranchenId,username,passwort,firmenname,firmenadresse,PLZ,ort) values ('" & SqlText(Me.ddlFirmenbranche.SelectedItem.Value) & "', '" & SqlText(txtUsernameFirma.Text) & "', '" & SqlText(txtPasswortFirma.Text) & "', '" & SqlText(txtFirmenname.Text) & "', '" & SqlText(txtFirmenadresse.Text) & "', '" & CInt(txtPLZFirma.Text) & "', '" & SqlText(txtOrtFirma.Text) & "')")
+                erfolgreich = DBCommand.AktionsAbfrage("Insert into tblFirmen (firmenbranchenId,username,passwort,firmenname,firmenadresse,PLZ,ort) values ('" & SqlText(Me.ddlFirmenbranche.SelectedItem.Value) & "', '" & SqlText(txtUsernameFirma.Text) & "', '" & DBCommand.PasswortHash(txtUsernameFirma.Text, txtPasswortFirma.Text) & "', '" & SqlText(txtFirmenname.Text) & "', '" & SqlText(txtFirmenadresse.Text) & "', '" & SqlText(txtPLZFirma.Text) & "', '" & SqlText(txtOrtFirma.Text) & "')")
                 If erfolgreich = True Then
                     'Benutzerinformation
                     Response.Write("<script>alert('Registrierung wurde gespeichert. Klicken Sie auf Log In um sich einzuloggen.')</script>")
@@ -223,7 +224,7 @@ Partial Class PersonRegistrierung
             If dt.Rows.Count = 0 Then
                 'Input eintragen
                 Dim erfolgreich As Boolean
-                erfolgreich = DBCommand.AktionsAbfrage("Insert into tblPersonen (username,passwort,vorname,nachname,wohnadresse,PLZ,ort,geburtsdatum,geschlecht) values ('" & SqlText(txtUsername.Text) & "', '" & SqlText(txtPasswort.Text) & "', '" & SqlText(txtVorname.Text) & "', '" & SqlText(txtNachname.Text) & "', '" & SqlText(txtWohnadresse.Text) & "', '" & CInt(txtPLZ.Text) & "', '" & SqlText(txtOrt.Text) & "', '" & SqlText(txtGeburtsdatum.Text) & "', '" & SqlText(ddlGeschlecht.SelectedValue) & "')")
+                erfolgreich = DBCommand.AktionsAbfrage("Insert into tblPersonen (username,passwort,vorname,nachname,wohnadresse,PLZ,ort,geburtsdatum,geschlecht) values ('" & SqlText(txtUsername.Text) & "', '" & DBCommand.PasswortHash(txtUsername.Text, txtPasswort.Text) & "', '" & SqlText(txtVorname.Text) & "', '" & SqlText(txtNachname.Text) & "', '" & SqlText(txtWohnadresse.Text) & "', '" & SqlText(txtPLZ.Text) & "', '" & SqlText(txtOrt.Text) & "', '" & SqlText(txtGeburtsdatum.Text) & "', '" & SqlText(ddlGeschlecht.SelectedValue) & "')")
                 If erfolgreich = True Then
                     'Benutzerinformation
                     Response.Write("<script>alert('Registrierung wurde gespeichert. Klicken Sie auf LOG IN um sich einzuloggen.')</script>")

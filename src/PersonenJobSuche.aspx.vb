@@ -42,7 +42,7 @@ Public Class PersonenJobSuche
     '*****************************************************************************************
 
     Function fillDataGrid() As Boolean
-
+        Me.dgrAngebote.Visible = True
         If txtSuchtext.Text = "" And lbBranche.SelectedItem.Text = "Alle" Then
             If optJobangebot.Checked = True Then
                 Session("PagingSelect") = "SELECT tblJobangebote.ID as Nr,left(tblJobangebote.angebotsText,20) AS Text, tblFirmen.firmenname AS Firma, tblFirmen.ort AS Ort, tblFirmenbranchen.bezeichnung as Branche FROM tblJobangebote INNER JOIN tblFirmen ON tblJobangebote.firmenID = tblFirmen.ID INNER JOIN tblFirmenbranchen ON tblFirmen.firmenbranchenID = tblFirmenbranchen.ID "
@@ -78,7 +78,7 @@ Public Class PersonenJobSuche
         ElseIf (Not txtSuchtext.Text = "" And Not lbBranche.SelectedItem.Text = "Alle") Then
 
             If optJobangebot.Checked = True Then
-                Session("PagingSelect") = "SELECT tblJobangebote.ID, left(tblJobangebote.angebotsText,20) AS Text, tblFirmen.firmenname AS Firma, tblFirmen.ort AS Ort, tblFirmenbranchen.bezeichnung as Branche FROM tblJobangebote INNER JOIN tblFirmen ON tblJobangebote.firmenID = tblFirmen.ID INNER JOIN tblFirmenbranchen ON tblFirmen.firmenbranchenID = tblFirmenbranchen.ID WHERE tblJobangebote.angebotsText LIKE '%" & txtSuchtext.Text.Replace("'", "''") & "%' and tblFirmenbranchen.bezeichnung LIKE '%" & lbBranche.SelectedItem.Text.Replace("'", "''") & "%'"
+                Session("PagingSelect") = "SELECT tblJobangebote.ID, left(tblJobangebote.angebotsText,20) AS Text, tblFirmen.firmenname AS Firma, tblFirmen.ort AS Ort, tblFirmenbranchen.bezeichnung as Branche FROM tblJobangebote INNER JOIN tblFirmen ON tblJobangebote.firmenID = tblFirmen.ID INNER JOIN tblFirmenbranchen ON tblFirmen.firmenbranchenID = tblFirmenbranchen.ID WHERE tblJobangebote.angebotsText LIKE '%" & txtSuchtext.Text.Replace("'", "''") & "%' and tblFirmenbranchen.ID = '" & CInt(lbBranche.SelectedItem.Value) & "'"
 
                 Dim tblAngebotesuche As DataTable = DBCommand.Abfrage(CType(Session("PagingSelect"), String))
                 If tblAngebotesuche.Rows.Count = 0 Then
@@ -94,7 +94,7 @@ Public Class PersonenJobSuche
                     Me.dgrAngebote.DataBind()
                 End If
             ElseIf optPraktikumsplatz.Checked = True Then
-                Session("PagingSelect") = "SELECT tblPraktikumsangebote.ID, left(tblPraktikumsangebote.angebotsText,20) AS Text, tblFirmen.firmenname AS Firma, tblFirmen.ort AS Ort, tblFirmenbranchen.bezeichnung as Branche FROM  tblPraktikumsangebote INNER JOIN tblFirmen ON tblPraktikumsangebote.firmenID = tblFirmen.ID INNER JOIN tblFirmenbranchen ON tblFirmen.firmenbranchenID = tblFirmenbranchen.ID Where  tblPraktikumsangebote.angebotsText like '%" & txtSuchtext.Text.Replace("'", "''") & "%' and tblFirmenbranchen.bezeichnung LIKE '%" & lbBranche.SelectedItem.Text.Replace("'", "''") & "%'"
+                Session("PagingSelect") = "SELECT tblPraktikumsangebote.ID, left(tblPraktikumsangebote.angebotsText,20) AS Text, tblFirmen.firmenname AS Firma, tblFirmen.ort AS Ort, tblFirmenbranchen.bezeichnung as Branche FROM  tblPraktikumsangebote INNER JOIN tblFirmen ON tblPraktikumsangebote.firmenID = tblFirmen.ID INNER JOIN tblFirmenbranchen ON tblFirmen.firmenbranchenID = tblFirmenbranchen.ID Where  tblPraktikumsangebote.angebotsText like '%" & txtSuchtext.Text.Replace("'", "''") & "%' and tblFirmenbranchen.ID = '" & CInt(lbBranche.SelectedItem.Value) & "'"
                 Dim tblPandesuche As DataTable = DBCommand.Abfrage(CType(Session("PagingSelect"), String))
                 If tblPandesuche.Rows.Count = 0 Then
                     Response.Write("<script>alert('Keine Praktikumsangebote vorhanden.')</script>")
@@ -114,7 +114,7 @@ Public Class PersonenJobSuche
 
             If optJobangebot.Checked = True Then
 
-                Session("PagingSelect") = "SELECT tblJobangebote.ID, left(tblJobangebote.angebotsText,20) AS Text, tblFirmen.firmenname AS Firma, tblFirmen.ort AS Ort, tblFirmenbranchen.bezeichnung as Branche FROM tblJobangebote INNER JOIN tblFirmen ON tblJobangebote.firmenID = tblFirmen.ID INNER JOIN tblFirmenbranchen ON tblFirmen.firmenbranchenID = tblFirmenbranchen.ID WHERE  tblFirmenbranchen.bezeichnung LIKE '%" & lbBranche.SelectedItem.Text.Replace("'", "''") & "%'"
+                Session("PagingSelect") = "SELECT tblJobangebote.ID, left(tblJobangebote.angebotsText,20) AS Text, tblFirmen.firmenname AS Firma, tblFirmen.ort AS Ort, tblFirmenbranchen.bezeichnung as Branche FROM tblJobangebote INNER JOIN tblFirmen ON tblJobangebote.firmenID = tblFirmen.ID INNER JOIN tblFirmenbranchen ON tblFirmen.firmenbranchenID = tblFirmenbranchen.ID WHERE  tblFirmenbranchen.ID = '" & CInt(lbBranche.SelectedItem.Value) & "'"
                 Dim tblBranche As DataTable = DBCommand.Abfrage(CType(Session("PagingSelect"), String))
 
                 If tblBranche.Rows.Count = 0 Then
@@ -133,7 +133,7 @@ Public Class PersonenJobSuche
                 End If
 
             ElseIf optPraktikumsplatz.Checked = True Then
-                Session("PagingSelect") = "SELECT tblPraktikumsangebote.ID, Left(tblPraktikumsangebote.angebotsText,20) AS Text, tblFirmen.firmenname AS Firma, tblFirmen.ort AS Ort, tblFirmenbranchen.bezeichnung as Branche FROM  tblPraktikumsangebote INNER JOIN tblFirmen ON tblPraktikumsangebote.firmenID = tblFirmen.ID INNER JOIN tblFirmenbranchen ON tblFirmen.firmenbranchenID = tblFirmenbranchen.ID Where tblFirmenbranchen.bezeichnung LIKE '%" & lbBranche.SelectedItem.Text.Replace("'", "''") & "%'"
+                Session("PagingSelect") = "SELECT tblPraktikumsangebote.ID, Left(tblPraktikumsangebote.angebotsText,20) AS Text, tblFirmen.firmenname AS Firma, tblFirmen.ort AS Ort, tblFirmenbranchen.bezeichnung as Branche FROM  tblPraktikumsangebote INNER JOIN tblFirmen ON tblPraktikumsangebote.firmenID = tblFirmen.ID INNER JOIN tblFirmenbranchen ON tblFirmen.firmenbranchenID = tblFirmenbranchen.ID Where tblFirmenbranchen.ID = '" & CInt(lbBranche.SelectedItem.Value) & "'"
                 Dim tblPdrBranche As DataTable = DBCommand.Abfrage(CType(Session("PagingSelect"), String))
                 If tblPdrBranche.Rows.Count = 0 Then
                     Response.Write("<script>alert('Keine Praktikumsangebote vorhanden.')</script>")

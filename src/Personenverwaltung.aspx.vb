@@ -81,17 +81,19 @@ Public Class Personenverwaltung
 
 
             Dim dtt As DataTable = DBCommand.Abfrage("select username,vorname,nachname,wohnadresse,PLZ,ort,geburtsdatum,geschlecht from tblPersonen  Where tblPersonen.ID =  '" & CInt(Session("Personid")) & "'")
-            txtUsername.Text = dtt.Rows(0).Item(0) : txtVorname.Text = dtt.Rows(0).Item(1) : txtNachname.Text = dtt.Rows(0).Item(2) : txtWohnadresse.Text = dtt.Rows(0).Item(3)
-            txtPLZ.Text = dtt.Rows(0).Item(4) : txtOrt.Text = dtt.Rows(0).Item(5) : txtGeburtsdatum.Text = dtt.Rows(0).Item(6)
+            If dtt.Rows.Count > 0 Then
+                txtUsername.Text = dtt.Rows(0).Item(0) : txtVorname.Text = dtt.Rows(0).Item(1) : txtNachname.Text = dtt.Rows(0).Item(2) : txtWohnadresse.Text = dtt.Rows(0).Item(3)
+                txtPLZ.Text = dtt.Rows(0).Item(4) : txtOrt.Text = dtt.Rows(0).Item(5) : txtGeburtsdatum.Text = dtt.Rows(0).Item(6) : ddlGeschlecht.SelectedValue = dtt.Rows(0).Item(7)
+            End If
 
         End If
 
     End Sub
 
     Private Sub lbtnÄnderungenSpeichern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbtnÄnderungenSpeichern.Click
-
-        If DBCommand.AktionsAbfrage("update tblPersonen set passwort = '" & Replace(txtPasswort.Text, "'", "''") & "',vorname = '" & Replace(txtVorname.Text, "'", "''") & "',nachname = '" & Replace(txtNachname.Text, "'", "''") & _
-                                        "',wohnadresse = '" & Replace(txtWohnadresse.Text, "'", "''") & "',PLZ = '" & CInt(txtPLZ.Text) & "',ort = '" & Replace(txtOrt.Text, "'", "''") & "',geburtsdatum = '" & Replace(txtGeburtsdatum.Text, "'", "''") & _
+        If Not Page.IsValid Then Exit Sub
+        If DBCommand.AktionsAbfrage("update tblPersonen set passwort = '" & DBCommand.PasswortHash(txtUsername.Text, txtPasswort.Text) & "',vorname = '" & Replace(txtVorname.Text, "'", "''") & "',nachname = '" & Replace(txtNachname.Text, "'", "''") & _
+                                        "',wohnadresse = '" & Replace(txtWohnadresse.Text, "'", "''") & "',PLZ = '" & Replace(txtPLZ.Text, "'", "''") & "',ort = '" & Replace(txtOrt.Text, "'", "''") & "',geburtsdatum = '" & Replace(txtGeburtsdatum.Text, "'", "''") & _
                                         "',geschlecht = '" & Replace(ddlGeschlecht.SelectedValue, "'", "''") & "' Where tblPersonen.ID =  '" & CInt(Session("Personid")) & "' and username = '" & Replace(txtUsername.Text, "'", "''") & "'") = True Then
 
             Response.Write("<script>alert('Änderungen wurde gespeichert.')</script>")

@@ -63,7 +63,7 @@ Public Class Start
                     If txtPasswort.Text = "" Then
                         Response.Write("<script>alert('Sie müssen ein Passwort eingegeben!')</script>")
                     Else
-                        Dim Rows2 As DataTable = DBCommand.Abfrage("Select ID from tblFirmen where tblFirmen.username = '" & Replace(txtUsername.Text, "'", "''") & "' and tblFirmen.passwort = '" & Replace(txtPasswort.Text, "'", "''") & "'")
+                        Dim Rows2 As DataTable = DBCommand.Abfrage("Select ID from tblFirmen where tblFirmen.username = '" & Replace(txtUsername.Text, "'", "''") & "' and tblFirmen.passwort = '" & DBCommand.PasswortHash(txtUsername.Text, txtPasswort.Text) & "'")
                         If Rows2.Rows.Count = 0 Then
                             Response.Write("<script>alert('Sie haben ein Falsches Passwort eingegeben!')</script>")
                             Session("1Name") = txtUsername.Text
@@ -103,13 +103,16 @@ Public Class Start
                 If CInt(Session("AlleVersuch")) >= 3 Then
                     Response.Redirect("ErrorLogIn.htm")
                 End If
+                If CInt(Session("NonUser")) >= 3 Then
+                    Response.Redirect("ErrorLogIn.htm")
+                End If
             ElseIf rbtPerson.Checked = True Then
                 Dim Rows As DataTable = DBCommand.Abfrage("Select ID from tblPersonen where tblPersonen.username = '" & Replace(txtUsername.Text, "'", "''") & "' and tblPersonen.inaktiv = 0 ")
                 If Rows.Rows.Count = 0 Then
                     Response.Write("<script>alert('Dieser Username ist nicht Registriert!')</script>")
                     Session("NonUser") = CInt(Session("NonUser")) + 1
                 Else
-                    Dim Rows2 As DataTable = DBCommand.Abfrage("Select ID from tblPersonen where tblPersonen.username = '" & Replace(txtUsername.Text, "'", "''") & "' and tblPersonen.passwort = '" & Replace(txtPasswort.Text, "'", "''") & "'")
+                    Dim Rows2 As DataTable = DBCommand.Abfrage("Select ID from tblPersonen where tblPersonen.username = '" & Replace(txtUsername.Text, "'", "''") & "' and tblPersonen.passwort = '" & DBCommand.PasswortHash(txtUsername.Text, txtPasswort.Text) & "'")
                     If Rows2.Rows.Count = 0 Then
                         Response.Write("<script>alert('Sie haben ein Falsches Passwort eingegeben!')</script>")
                         Session("1Name") = txtUsername.Text

@@ -1,27 +1,41 @@
 <Collection("Site")>
 Public Class AccountTests
     Private ReadOnly browser As New Browser
+    Private ReadOnly host As Site
 
     Public Sub New(site As Site)
+        host = site
     End Sub
 
     <Fact>
     Public Sub PersonRegistersAndLogsIn()
         Dim user = Site.NewName("person")
-        Dim page = browser.RegisterPerson(user, "geheim1")
+        Dim password = Site.NewName("pw")
+        Dim page = browser.RegisterPerson(user, password)
         Assert.Contains("Registrierung wurde gespeichert", page)
         Assert.Contains("id=""btnWeiter""", page)
         Assert.DoesNotContain("id=""btnRegistrieren""", page)
-        browser.LogIn("rbtPerson", user, "geheim1")
+        Assert.False(host.Stores(password))
+        browser.LogIn("rbtPerson", user, password)
         Assert.Equal("/Personenverwaltung.aspx", browser.Address.AbsolutePath)
     End Sub
 
     <Fact>
     Public Sub CompanyRegistersAndLogsIn()
         Dim user = Site.NewName("firma")
-        Assert.Contains("Registrierung wurde gespeichert", browser.RegisterCompany(user, "geheim1"))
-        browser.LogIn("rbtFirma", user, "geheim1")
+        Dim password = Site.NewName("pw")
+        Assert.Contains("Registrierung wurde gespeichert", browser.RegisterCompany(user, password))
+        Assert.False(host.Stores(password))
+        browser.LogIn("rbtFirma", user, password)
         Assert.Equal("/FirmenVerwaltung.aspx", browser.Address.AbsolutePath)
+    End Sub
+
+    <Fact>
+    Public Sub RegistrationChecksItsFieldsOnTheServer()
+        Dim user = Site.NewName("person")
+        Assert.Contains("Die PLZ ist eine Zahl.", browser.RegisterPerson(user, "geheim1", "12a45"))
+        Assert.DoesNotContain("Registrierung wurde gespeichert", browser.Html)
+        Assert.Contains("Registrierung wurde gespeichert", browser.RegisterPerson(user, "geheim1"))
     End Sub
 
     <Fact>

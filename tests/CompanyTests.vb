@@ -2,8 +2,10 @@
 Public Class CompanyTests
     Private ReadOnly browser As New Browser
     Private ReadOnly user As String = Site.NewName("firma")
+    Private ReadOnly host As Site
 
     Public Sub New(site As Site)
+        host = site
         browser.RegisterCompany(user, "geheim1", "Alt GmbH")
         browser.LogIn("rbtFirma", user, "geheim1")
     End Sub
@@ -24,26 +26,33 @@ Public Class CompanyTests
 
     <Fact>
     Public Sub CompanyEditsItsData()
+        Assert.Contains("id=""txtFirmenname""", New Browser().Open("FirmenDatenVerwalten.aspx"))
         browser.Link("Verwalten")
         Assert.Equal("/FirmenDatenVerwalten.aspx", browser.Address.AbsolutePath)
         Assert.Contains("value=""Alt GmbH""", browser.Html)
         Assert.Contains(">Handel</option>", browser.Html)
-        browser.PostBack("lbtnÄnderungenSpeichern", New With {.txtPasswortFirma = "neu12345", .txtPasswortBestätigungFirma = "neu12345", .txtFirmenname = "Neu AG", .txtOrtFirma = "Bonn", .ddlFirmenbranche = "3"})
+        Dim password = Site.NewName("pw")
+        browser.PostBack("lbtnÄnderungenSpeichern", New With {.txtPasswortFirma = password, .txtPasswortBestätigungFirma = password, .txtFirmenname = "Neu AG", .txtPLZFirma = "01067", .txtOrtFirma = "Bonn", .ddlFirmenbranche = "3"})
         Assert.Contains("Änderungen wurde gespeichert", browser.Html)
+        Assert.False(host.Stores(password))
         browser.Open("FirmenDatenVerwalten.aspx")
         Assert.Contains("value=""Neu AG""", browser.Html)
+        Assert.Contains("value=""01067""", browser.Html)
         Assert.Contains("value=""Bonn""", browser.Html)
+        Assert.Contains("selected=""selected"" value=""3""", browser.Html)
         browser.Link("Abbrechen")
         Assert.Equal("/FirmenVerwaltung.aspx", browser.Address.AbsolutePath)
-        browser.LogIn("rbtFirma", user, "neu12345")
+        browser.LogIn("rbtFirma", user, password)
         Assert.Equal("/FirmenVerwaltung.aspx", browser.Address.AbsolutePath)
     End Sub
 
     <Fact>
     Public Sub CompanyPagesAndDeletesOffers()
-        For i = 1 To 12
+        For i = 1 To 11
             browser.AddOffer("Stelle " & i)
         Next
+        browser.Open("FirmenAngeboteHinzufügen.aspx")
+        browser.Click("lblHinzufügen", New With {.txtAngebotstext = "Stelle 12"})
         browser.AddOffer("Praktikum A", "1")
         browser.Open("FirmenVerwaltung.aspx")
         browser.Link("Angebote löschen")
@@ -53,6 +62,7 @@ Public Class CompanyTests
         Assert.DoesNotContain(">Stelle 6</td>", browser.Html)
         browser.Link("3")
         Assert.Contains(">Stelle 12</td>", browser.Html)
+        Assert.DoesNotContain("NULL", browser.Html)
         Assert.DoesNotContain(">Stelle 10</td>", browser.Html)
         browser.Link("2")
         Assert.Contains(">Stelle 6</td>", browser.Html)
@@ -65,7 +75,7 @@ Public Class CompanyTests
         Assert.Contains("Jobangebot wurde gelöscht", browser.Html)
         Assert.Contains(">Stelle 1</td>", browser.Html)
         Assert.DoesNotContain("Stelle 12", browser.Html)
-        browser.PostBack("optPraktikumsplatz")
+        Assert.DoesNotContain("NULL", browser.PostBack("optPraktikumsplatz"))
         browser.Click(browser.RowButton("Praktikum A"))
         Assert.Contains("Praktikumsangebot wurde gelöscht", browser.Html)
         Assert.Contains("Keine Praktikumsangebot vorhanden", browser.Html)

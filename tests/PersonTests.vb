@@ -3,8 +3,10 @@ Public Class PersonTests
     Private ReadOnly browser As New Browser
     Private ReadOnly company As New Browser
     Private ReadOnly token As String = Site.NewName("tok")
+    Private ReadOnly host As Site
 
     Public Sub New(site As Site)
+        host = site
         browser.RegisterPerson(token, "geheim1")
         browser.LogIn("rbtPerson", token, "geheim1")
     End Sub
@@ -55,18 +57,21 @@ Public Class PersonTests
 
     <Fact>
     Public Sub PersonEditsData()
+        Assert.Contains("id=""txtVorname""", New Browser().Open("PersonenDatenVerwaltung.aspx"))
         browser.Link("Verwalten")
         Assert.Equal("/PersonenDatenVerwaltung.aspx", browser.Address.AbsolutePath)
         Assert.Contains("value=""Anna""", browser.Html)
         Assert.Contains("value=""01.02.1990""", browser.Html)
-        browser.PostBack("lbtnÄnderungenSpeichern", New With {.txtPasswort = "neu12345", .txtPasswortBestätigung = "neu12345", .txtVorname = "Berta", .txtGeburtsdatum = "03.04.1985", .ddlGeschlecht = "weiblich"})
+        Dim password = Site.NewName("pw")
+        browser.PostBack("lbtnÄnderungenSpeichern", New With {.txtPasswort = password, .txtPasswortBestätigung = password, .txtVorname = "Berta", .txtGeburtsdatum = "03.04.1985", .ddlGeschlecht = "weiblich"})
         Assert.Contains("Änderungen wurde gespeichert", browser.Html)
+        Assert.False(host.Stores(password))
         browser.Open("PersonenDatenVerwaltung.aspx")
         Assert.Contains("value=""Berta""", browser.Html)
         Assert.Contains("value=""03.04.1985""", browser.Html)
         browser.Link("Abbrechen")
         Assert.Equal("/Personenverwaltung.aspx", browser.Address.AbsolutePath)
-        browser.LogIn("rbtPerson", token, "neu12345")
+        browser.LogIn("rbtPerson", token, password)
         Assert.Equal("/Personenverwaltung.aspx", browser.Address.AbsolutePath)
     End Sub
 
@@ -95,6 +100,8 @@ Public Class PersonTests
         Assert.Equal(5, Search("optJobangebot", token, "Alle").Length)
         browser.Link("&gt;")
         Assert.Equal({"Viele " & token}, Listed())
+        Dim expired As New Browser With {.Html = browser.Html, .Address = browser.Address}
+        Assert.Contains("id=""lbtnSuchen""", expired.Link("&lt;"))
     End Sub
 
     <Theory>
@@ -128,15 +135,35 @@ Public Class PersonTests
         browser.Link("&gt;")
         Assert.Contains(">Bewerbung 6 " & token & "</td>", browser.Html)
         Assert.DoesNotContain(">Bewerbung 1 ", browser.Html)
-        browser.Link("&lt;")
+        Assert.Contains("Bewerbung wurde gelöscht", browser.Click(browser.RowButton("Bewerbung 6 " & token)))
+        Assert.Contains(">Bewerbung 5 " & token & "</td>", browser.Html)
         Assert.Contains("Bewerbung wurde gelöscht", browser.Click(browser.RowButton("Bewerbung 1 " & token)))
         Assert.DoesNotContain("Bewerbung 1 ", browser.Html)
-        Assert.Contains(">Bewerbung 6 " & token & "</td>", browser.Html)
+        Assert.DoesNotContain("Bewerbung 6 ", browser.Html)
         browser.PostBack("optPraktikumsplatz")
         Assert.Contains(">Praktikum bitte " & token & "</td>", browser.Html)
         browser.Click(browser.RowButton("Praktikum bitte " & token))
         Assert.Contains("Keine Praktikumsbewerbung vorhanden", browser.Html)
         browser.Link("Abbrechen")
-        Assert.Contains(">(5)      Bewerbungen für Jobangebote und<", browser.Html)
+        Assert.Contains(">(4)      Bewerbungen für Jobangebote und<", browser.Html)
+    End Sub
+End Class
+
+<Collection("EmptySite")>
+Public Class EmptySiteTests
+    Private ReadOnly person As New Browser
+    Private ReadOnly company As New Browser
+
+    Public Sub New(site As Site)
+    End Sub
+
+    <Fact>
+    Public Sub SearchShowsOffersAddedAfterAnEmptySearch()
+        Assert.Contains("Keine Jobangebote vorhanden", person.SearchOffers("optJobangebot", ""))
+        Dim user = Site.NewName("firma")
+        company.RegisterCompany(user, "geheim1", "Erste GmbH")
+        company.LogIn("rbtFirma", user, "geheim1")
+        company.AddOffer("Erstes Angebot")
+        Assert.Contains(">Erste GmbH</td>", person.PostBack("lbtnSuchen"))
     End Sub
 End Class

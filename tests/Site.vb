@@ -1,3 +1,5 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>Starts the site with start.sh on a fresh database and stops it afterwards.</summary>
 Public Class Site
     Implements IDisposable
@@ -5,11 +7,12 @@ Public Class Site
     Public Const Url As String = "http://127.0.0.1:8080/"
     Private ReadOnly process As Process
     Private Shared counter As Integer
+    Public ReadOnly Property Database As String
 
     Public Sub New()
         Dim root = Path.GetFullPath(Path.Combine(AppContext.BaseDirectory, "../../../.."))
-        Dim database = Path.Combine(Path.GetTempPath(), "job2go-" & Guid.NewGuid().ToString("N") & ".db")
-        process = Process.Start(New ProcessStartInfo("bash", {Path.Combine(root, "start.sh"), database}))
+        Database = Path.Combine(Path.GetTempPath(), "job2go-" & Guid.NewGuid().ToString("N") & ".db")
+        process = Process.Start(New ProcessStartInfo("bash", {Path.Combine(root, "start.sh"), Database}))
         Using client As New HttpClient
             For i = 1 To 120
                 Try
@@ -27,6 +30,11 @@ Public Class Site
         Return prefix & Threading.Interlocked.Increment(counter) & Guid.NewGuid().ToString("N").Substring(0, 6)
     End Function
 
+    ''' <summary>Whether the database file holds this text anywhere.</summary>
+    Public Function Stores(value As String) As Boolean
+        Return Text.Encoding.Latin1.GetString(File.ReadAllBytes(Database)).Contains(value)
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         process.Kill(True)
         process.WaitForExit()
@@ -35,6 +43,12 @@ End Class
 
 <CollectionDefinition("Site")>
 Public Class SiteCollection
+    Implements ICollectionFixture(Of Site)
+End Class
+
+''' <summary>A second site, started when the first has stopped, whose database holds no offers.</summary>
+<CollectionDefinition("EmptySite")>
+Public Class EmptySiteCollection
     Implements ICollectionFixture(Of Site)
 End Class
 
@@ -131,10 +145,10 @@ Public Class Browser
         Return Load(client.PostAsync(New Uri(Address, action), New FormUrlEncodedContent(values)).Result)
     End Function
 
-    Public Function RegisterPerson(user As String, password As String) As String
+    Public Function RegisterPerson(user As String, password As String, Optional plz As String = "10115") As String
         Open("Registrierung.aspx")
         Return Click("btnRegistrieren", New With {.txtUsername = user, .txtPasswort = password, .txtPasswortBestätigung = password, .txtVorname = "Anna", .txtNachname = "Muster",
-                     .txtWohnadresse = "Hauptstraße 1", .txtPLZ = "10115", .txtOrt = "Berlin", .txtGeburtsdatum = "01.02.1990", .ddlGeschlecht = "weiblich"})
+                     .txtWohnadresse = "Hauptstraße 1", .txtPLZ = plz, .txtOrt = "Berlin", .txtGeburtsdatum = "01.02.1990", .ddlGeschlecht = "weiblich"})
     End Function
 
     Public Function RegisterCompany(user As String, password As String, Optional firmenname As String = "Muster GmbH", Optional branche As String = "1") As String

@@ -9,7 +9,7 @@ CREATE TABLE tblFirmen (
     passwort nvarchar(50) NOT NULL,
     firmenname nvarchar(100) NOT NULL,
     firmenadresse nvarchar(100) NOT NULL,
-    PLZ int NOT NULL,
+    PLZ nvarchar(5) NOT NULL,
     ort nvarchar(50) NOT NULL,
     inaktiv bit NOT NULL DEFAULT 0
 );
@@ -20,7 +20,7 @@ CREATE TABLE tblPersonen (
     vorname nvarchar(50) NOT NULL,
     nachname nvarchar(50) NOT NULL,
     wohnadresse nvarchar(100) NOT NULL,
-    PLZ int NOT NULL,
+    PLZ nvarchar(5) NOT NULL,
     ort nvarchar(50) NOT NULL,
     geburtsdatum nvarchar(10) NOT NULL,
     geschlecht nvarchar(10) NOT NULL,
