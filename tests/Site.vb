@@ -36,7 +36,8 @@ Public Class Site
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        process.Kill(True)
+        ' SIGTERM lets start.sh stop its servers and wait for them, so the next site finds its ports free.
+        Process.Start("kill", {process.Id.ToString()}).WaitForExit()
         process.WaitForExit()
     End Sub
 End Class
