@@ -114,12 +114,10 @@ Public Class BewerbungLöschen
     End Sub
 
     Private Sub dgrBewerbungen_PageIndexChanged(ByVal source As Object, ByVal e As System.Web.UI.WebControls.DataGridPageChangedEventArgs) Handles dgrBewerbungen.PageIndexChanged
-        Dim dst As New DataTable
-        dst = DBCommand.Abfrage(CStr(Session("PagingSelect")))
+        Dim dst As DataTable = DBCommand.Abfrage(CStr(Session("PagingSelect")))
         dgrBewerbungen.DataSource = dst
         ' The page index must be set before DataBind so the grid renders the requested page.
         dgrBewerbungen.CurrentPageIndex = e.NewPageIndex
-        Dim intPage As Integer = e.NewPageIndex + 1
         dgrBewerbungen.Visible = True
         dgrBewerbungen.DataBind()
     End Sub

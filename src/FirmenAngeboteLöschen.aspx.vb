@@ -33,7 +33,7 @@ Public Class FirmenAngeboteLöschen
         Dim angebote As DataTable
         If optJobangebot.Checked = True Then
             ' Date style 104 renders the validity dates as dd.mm.yyyy text.
-            Session("PagingSelect") = ("SELECT tblJobangebote.ID AS ID, tblJobangebote.angebotsText AS Angebotstext, tblJobangebote.gehalt AS Gehalt, convert(varchar(25),tblJobangebote.gültig_von,(104)) AS Von, convert(varchar(25),tblJobangebote.gültig_bis,(104)) AS Bis FROM tblJobangebote where tblJobangebote.firmenID = '" & CInt(Session("FirmaID")) & "' ")
+            Session("PagingSelect") = "SELECT tblJobangebote.ID AS ID, tblJobangebote.angebotsText AS Angebotstext, tblJobangebote.gehalt AS Gehalt, convert(varchar(25),tblJobangebote.gültig_von,(104)) AS Von, convert(varchar(25),tblJobangebote.gültig_bis,(104)) AS Bis FROM tblJobangebote where tblJobangebote.firmenID = '" & CInt(Session("FirmaID")) & "' "
             angebote = DBCommand.Abfrage(CStr(Session("PagingSelect")))
             ' With no rows, the grid is hidden. The option handlers make it visible again before
             ' they refill it.
@@ -45,7 +45,7 @@ Public Class FirmenAngeboteLöschen
                 dgrAngebote.DataBind()
             End If
         ElseIf optPraktikumsplatz.Checked = True Then
-            Session("PagingSelect") = ("SELECT tblPraktikumsangebote.ID AS ID, tblPraktikumsangebote.angebotsText AS Angebotstext, tblPraktikumsangebote.anzahlPraktikumspl AS Anzahl, convert(varchar(25),tblPraktikumsangebote.gültig_von,(104)) AS Von, convert(varchar(25),tblPraktikumsangebote.gültig_bis,(104)) AS Bis FROM tblPraktikumsangebote where tblPraktikumsangebote.firmenID = '" & CInt(Session("FirmaID")) & "' ")
+            Session("PagingSelect") = "SELECT tblPraktikumsangebote.ID AS ID, tblPraktikumsangebote.angebotsText AS Angebotstext, tblPraktikumsangebote.anzahlPraktikumspl AS Anzahl, convert(varchar(25),tblPraktikumsangebote.gültig_von,(104)) AS Von, convert(varchar(25),tblPraktikumsangebote.gültig_bis,(104)) AS Bis FROM tblPraktikumsangebote where tblPraktikumsangebote.firmenID = '" & CInt(Session("FirmaID")) & "' "
             angebote = DBCommand.Abfrage(CStr(Session("PagingSelect")))
             If angebote.Rows.Count = 0 Then
                 Response.Write("<script>alert('Keine Praktikumsangebot vorhanden.')</script>")
@@ -146,12 +146,9 @@ Public Class FirmenAngeboteLöschen
     ''' and bound at the new page index.
     ''' </summary>
     Private Sub dgrAngebote_PageIndexChanged(ByVal source As Object, ByVal e As System.Web.UI.WebControls.DataGridPageChangedEventArgs) Handles dgrAngebote.PageIndexChanged
-        Dim BewData As New DataTable
-        Dim count As Integer
-        BewData = DBCommand.Abfrage(CStr(Session("PagingSelect")))
-        dgrAngebote.DataSource = BewData
+        Dim angebote As DataTable = DBCommand.Abfrage(CStr(Session("PagingSelect")))
+        dgrAngebote.DataSource = angebote
         dgrAngebote.CurrentPageIndex = e.NewPageIndex
-        count = e.NewPageIndex + 1
         dgrAngebote.Visible = True
         dgrAngebote.DataBind()
     End Sub

@@ -32,7 +32,7 @@ Public Class FirmenAuswerten
     Public Function fillDataGrid() As Boolean
         Dim bewerbung As DataTable
         If optJobangebot.Checked = True Then
-            Session("PagingSelect") = ("SELECT tblJobangebote.ID,tblBewerbungen.ID AS Beberb, tblJobangebote.angebotsText AS Angebot, tblJobangebote.gehalt AS Gehalt, convert(varchar(25),tblJobangebote.gültig_von,(104)) AS ab,convert(varchar(25),tblJobangebote.gültig_bis,(104)) AS bis FROM tblFirmen INNER JOIN tblJobangebote ON tblFirmen.ID = tblJobangebote.firmenID INNER JOIN tblBewerbungen ON tblJobangebote.ID = tblBewerbungen.jobID WHERE tblFirmen.ID = '" & CInt(Session("FirmaID")) & "' ")
+            Session("PagingSelect") = "SELECT tblJobangebote.ID,tblBewerbungen.ID AS Beberb, tblJobangebote.angebotsText AS Angebot, tblJobangebote.gehalt AS Gehalt, convert(varchar(25),tblJobangebote.gültig_von,(104)) AS ab,convert(varchar(25),tblJobangebote.gültig_bis,(104)) AS bis FROM tblFirmen INNER JOIN tblJobangebote ON tblFirmen.ID = tblJobangebote.firmenID INNER JOIN tblBewerbungen ON tblJobangebote.ID = tblBewerbungen.jobID WHERE tblFirmen.ID = '" & CInt(Session("FirmaID")) & "' "
             bewerbung = DBCommand.Abfrage(CStr(Session("PagingSelect")))
             If bewerbung.Rows.Count = 0 Then
                 Response.Write("<script>alert('Keine Jobbewerbung vorhanden.')</script>")
@@ -42,7 +42,7 @@ Public Class FirmenAuswerten
                 dgrAngebote.DataBind()
             End If
         ElseIf optPraktikumsplatz.Checked = True Then
-            Session("PagingSelect") = ("SELECT tblPraktikumsangebote.ID, tblBewerbungen.ID AS Beberb, tblPraktikumsangebote.angebotsText AS Angebot, tblPraktikumsangebote.anzahlPraktikumspl AS Anzahl, convert(varchar(25),tblPraktikumsangebote.gültig_von,(104)) AS ab, convert(varchar(25),tblPraktikumsangebote.gültig_bis,(104)) AS bis FROM tblFirmen INNER JOIN tblPraktikumsangebote ON tblFirmen.ID = tblPraktikumsangebote.firmenID INNER JOIN tblBewerbungen ON tblPraktikumsangebote.ID = tblBewerbungen.praktikumID WHERE tblFirmen.ID = '" & CInt(Session("FirmaID")) & "' ")
+            Session("PagingSelect") = "SELECT tblPraktikumsangebote.ID, tblBewerbungen.ID AS Beberb, tblPraktikumsangebote.angebotsText AS Angebot, tblPraktikumsangebote.anzahlPraktikumspl AS Anzahl, convert(varchar(25),tblPraktikumsangebote.gültig_von,(104)) AS ab, convert(varchar(25),tblPraktikumsangebote.gültig_bis,(104)) AS bis FROM tblFirmen INNER JOIN tblPraktikumsangebote ON tblFirmen.ID = tblPraktikumsangebote.firmenID INNER JOIN tblBewerbungen ON tblPraktikumsangebote.ID = tblBewerbungen.praktikumID WHERE tblFirmen.ID = '" & CInt(Session("FirmaID")) & "' "
             bewerbung = DBCommand.Abfrage(CStr(Session("PagingSelect")))
             If bewerbung.Rows.Count = 0 Then
                 Response.Write("<script>alert('Keine Praktikumsbewerbung vorhanden.')</script>")
@@ -112,12 +112,9 @@ Public Class FirmenAuswerten
     ''' postbacks.
     ''' </summary>
     Private Sub dgrAngebote_PageIndexChanged(ByVal source As Object, ByVal e As System.Web.UI.WebControls.DataGridPageChangedEventArgs) Handles dgrAngebote.PageIndexChanged
-        Dim BewData As New DataTable
-        Dim count As Integer
-        BewData = DBCommand.Abfrage(CStr(Session("PagingSelect")))
+        Dim BewData As DataTable = DBCommand.Abfrage(CStr(Session("PagingSelect")))
         dgrAngebote.DataSource = BewData
         dgrAngebote.CurrentPageIndex = e.NewPageIndex
-        count = e.NewPageIndex + 1
         dgrAngebote.DataBind()
     End Sub
 #End Region

@@ -354,12 +354,10 @@ Public Class PersonenJobSuche
     End Sub
 
     Private Sub dgrAngebote_PageIndexChanged(ByVal source As Object, ByVal e As System.Web.UI.WebControls.DataGridPageChangedEventArgs) Handles dgrAngebote.PageIndexChanged
-        Dim tblAngebote As New DataTable
-        tblAngebote = DBCommand.Abfrage(CType(Session("PagingSelect"), String))
+        Dim tblAngebote As DataTable = DBCommand.Abfrage(CType(Session("PagingSelect"), String))
         Me.dgrAngebote.DataSource = tblAngebote
 
         Me.dgrAngebote.CurrentPageIndex = e.NewPageIndex
-        Dim Sitenummer As Integer = e.NewPageIndex + 1
 
         For Each datZeile As DataRow In tblAngebote.Rows
             datZeile(1) = CType(datZeile(1), String).PadLeft(20, Microsoft.VisualBasic.ChrW(32)).Insert(20, "...")
