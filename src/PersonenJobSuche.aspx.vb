@@ -52,7 +52,7 @@ Public Class PersonenJobSuche
                     Me.dgrAngebote.Visible = False
                 Else
                     For Each datZeile As DataRow In tblAngebote.Rows
-                        datZeile(1) = CType(datZeile(1), String).PadLeft(20, Microsoft.VisualBasic.ChrW(32)).Insert(20, "...")
+                        datZeile(1) = CType(datZeile(1), String).PadLeft(20, " "c).Insert(20, "...")
                     Next
 
                     'Datagrid anzeigen
@@ -67,7 +67,7 @@ Public Class PersonenJobSuche
                     Me.dgrAngebote.Visible = False
                 Else
                     For Each datZeile As DataRow In tblAngebote.Rows
-                        datZeile(1) = CType(datZeile(1), String).PadLeft(20, Microsoft.VisualBasic.ChrW(32)).Insert(20, "...")
+                        datZeile(1) = CType(datZeile(1), String).PadLeft(20, " "c).Insert(20, "...")
                     Next
                     'Datagrid anzeigen
                     Me.dgrAngebote.DataSource = tblAngebote
@@ -87,7 +87,7 @@ Public Class PersonenJobSuche
                     Me.dgrAngebote.DataBind()
                 Else
                     For Each datZeile As DataRow In tblAngebotesuche.Rows
-                        datZeile(1) = CType(datZeile(1), String).PadLeft(20, Microsoft.VisualBasic.ChrW(32)).Insert(20, "...")
+                        datZeile(1) = CType(datZeile(1), String).PadLeft(20, " "c).Insert(20, "...")
                     Next
                     'Datagrid anzeigen
                     Me.dgrAngebote.DataSource = tblAngebotesuche
@@ -102,7 +102,7 @@ Public Class PersonenJobSuche
                     Me.dgrAngebote.DataBind()
                 Else
                     For Each datZeile As DataRow In tblPandesuche.Rows
-                        datZeile(1) = CType(datZeile(1), String).PadLeft(20, Microsoft.VisualBasic.ChrW(32)).Insert(20, "...")
+                        datZeile(1) = CType(datZeile(1), String).PadLeft(20, " "c).Insert(20, "...")
                     Next
                     'Datagrid anzeigen
                     Me.dgrAngebote.DataSource = tblPandesuche
@@ -124,7 +124,7 @@ Public Class PersonenJobSuche
                 Else
 
                     For Each datZeile As DataRow In tblBranche.Rows
-                        datZeile(1) = CType(datZeile(1), String).PadLeft(20, Microsoft.VisualBasic.ChrW(32)).Insert(20, "...")
+                        datZeile(1) = CType(datZeile(1), String).PadLeft(20, " "c).Insert(20, "...")
                     Next
 
                     'Datagrid anzeigen
@@ -142,7 +142,7 @@ Public Class PersonenJobSuche
                 Else
 
                     For Each datZeile As DataRow In tblPdrBranche.Rows
-                        datZeile(1) = CType(datZeile(1), String).PadLeft(20, Microsoft.VisualBasic.ChrW(32)).Insert(20, "...")
+                        datZeile(1) = CType(datZeile(1), String).PadLeft(20, " "c).Insert(20, "...")
                     Next
 
                     'Datagrid anzeigen
@@ -163,7 +163,7 @@ Public Class PersonenJobSuche
                 Else
 
                     For Each datZeile As DataRow In tblAngebotesuche.Rows
-                        datZeile(1) = CType(datZeile(1), String).PadLeft(20, Microsoft.VisualBasic.ChrW(32)).Insert(20, "...")
+                        datZeile(1) = CType(datZeile(1), String).PadLeft(20, " "c).Insert(20, "...")
                     Next
 
                     'Datagrid anzeigen
@@ -180,7 +180,7 @@ Public Class PersonenJobSuche
                 Else
 
                     For Each datZeile As DataRow In tblPantext.Rows
-                        datZeile(1) = CType(datZeile(1), String).PadLeft(20, Microsoft.VisualBasic.ChrW(32)).Insert(20, "...")
+                        datZeile(1) = CType(datZeile(1), String).PadLeft(20, " "c).Insert(20, "...")
                     Next
 
                     'Datagrid anzeigen
@@ -360,7 +360,7 @@ Public Class PersonenJobSuche
         Me.dgrAngebote.CurrentPageIndex = e.NewPageIndex
 
         For Each datZeile As DataRow In tblAngebote.Rows
-            datZeile(1) = CType(datZeile(1), String).PadLeft(20, Microsoft.VisualBasic.ChrW(32)).Insert(20, "...")
+            datZeile(1) = CType(datZeile(1), String).PadLeft(20, " "c).Insert(20, "...")
         Next
 
         Me.dgrAngebote.DataBind()
