@@ -32,7 +32,7 @@ Public Class DBCommand
 
         Dim objDataSet As DataSet = New DataSet
         ' Adapter an die Datenbindung übergeben
-        Dim SqlCommand As New SqlDataAdapter(SelectString, myConnection)
+        Dim myDataAdapter As New SqlDataAdapter(SelectString, myConnection)
 
         ' SQL-Verbindung öffnen
         Try
@@ -40,7 +40,7 @@ Public Class DBCommand
             ' DataAdapter mit Tabelle füllen
             ' Hinweis: tablename ist ein Bezeichner, unter dem ein
             ' Zugriff auf die Tabelle möglich ist
-            SqlCommand.Fill(objDataSet, "ergebnis")
+            myDataAdapter.Fill(objDataSet, "ergebnis")
         Catch ex As Exception
 
         Finally
