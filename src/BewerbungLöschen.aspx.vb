@@ -32,9 +32,8 @@ Public Class BewerbungLöschen
     Function fillDataGrid() As Boolean
         If optJobangebot.Checked = True Then
             ' The query is kept in Session("PagingSelect") so a page change reruns it without
-            ' knowing which option is checked. Session keys are case-insensitive, so "Personid"
-            ' reads the same entry as "PersonID".
-            Session("PagingSelect") = "SELECT tblBewerbungen.ID as Nr, tblBewerbungen.bewerbungsText as Text,tblFirmen.firmenname as Firma FROM tblBewerbungen INNER JOIN tblJobangebote ON tblBewerbungen.jobID = tblJobangebote.ID INNER JOIN tblFirmen ON tblJobangebote.firmenID = tblFirmen.ID where tblBewerbungen.personenID = '" & CInt(Session("Personid")) & "' "
+            ' knowing which option is checked.
+            Session("PagingSelect") = "SELECT tblBewerbungen.ID as Nr, tblBewerbungen.bewerbungsText as Text,tblFirmen.firmenname as Firma FROM tblBewerbungen INNER JOIN tblJobangebote ON tblBewerbungen.jobID = tblJobangebote.ID INNER JOIN tblFirmen ON tblJobangebote.firmenID = tblFirmen.ID where tblBewerbungen.personenID = '" & CInt(Session("PersonID")) & "' "
             Dim tbl As DataTable
             tbl = DBCommand.Abfrage(CStr(Session("PagingSelect")))
 
@@ -50,7 +49,7 @@ Public Class BewerbungLöschen
             End If
 
         ElseIf optPraktikumsplatz.Checked = True Then
-            Session("PagingSelect") = "SELECT tblBewerbungen.ID as Nr, tblBewerbungen.bewerbungsText as Text,tblFirmen.firmenname as Firma FROM tblBewerbungen INNER JOIN tblPraktikumsangebote ON tblBewerbungen.praktikumID = tblPraktikumsangebote.ID INNER JOIN tblFirmen ON tblPraktikumsangebote.firmenID = tblFirmen.ID where tblBewerbungen.personenID = '" & CInt(Session("Personid")) & "' "
+            Session("PagingSelect") = "SELECT tblBewerbungen.ID as Nr, tblBewerbungen.bewerbungsText as Text,tblFirmen.firmenname as Firma FROM tblBewerbungen INNER JOIN tblPraktikumsangebote ON tblBewerbungen.praktikumID = tblPraktikumsangebote.ID INNER JOIN tblFirmen ON tblPraktikumsangebote.firmenID = tblFirmen.ID where tblBewerbungen.personenID = '" & CInt(Session("PersonID")) & "' "
             Dim tbl As DataTable
             tbl = DBCommand.Abfrage(CStr(Session("PagingSelect")))
 

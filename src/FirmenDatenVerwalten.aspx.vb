@@ -28,7 +28,7 @@ Public Class FirmenDatenVerwalten
         'Put user code to initialize the page here
 
         If Page.IsPostBack = False Then
-            Dim FirmenDetailAbfrage As DataTable = Abfrage("SELECT username,firmenname,firmenadresse,PLZ,ort,firmenbranchenID FROM tblFirmen  Where tblFirmen.ID =  '" & CInt(Session("Firmaid")) & "'")
+            Dim FirmenDetailAbfrage As DataTable = Abfrage("SELECT username,firmenname,firmenadresse,PLZ,ort,firmenbranchenID FROM tblFirmen  Where tblFirmen.ID =  '" & CInt(Session("FirmaID")) & "'")
             If FirmenDetailAbfrage.Rows.Count > 0 Then
                 txtUsernameFirma.Text = CStr(FirmenDetailAbfrage.Rows(0)(0))
                 txtFirmenname.Text = CStr(FirmenDetailAbfrage.Rows(0)(1))

@@ -92,13 +92,12 @@ Public Class Firmenverwaltung
 
     Private Sub lblAngeboteges_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblAngeboteges.Load
 
-        ' Session keys are not case-sensitive, so "Firmaid" reads the entry stored as "FirmaID".
         ' CInt turns a missing value into 0 and throws on text that is not a number.
-        Dim DT1 As DataTable = DBCommand.Abfrage("SELECT COUNT(ID) FROM tblPraktikumsangebote WHERE firmenID = '" & CStr(CInt(Session.Item("Firmaid"))) & "'")
+        Dim DT1 As DataTable = DBCommand.Abfrage("SELECT COUNT(ID) FROM tblPraktikumsangebote WHERE firmenID = '" & CInt(Session.Item("FirmaID")) & "'")
         ' COUNT always returns one row, so Rows(0)(0) exists and is 0 when there are no offers.
         Dim Prakt As Integer = CInt(DT1.Rows(0)(0))
 
-        Dim DT2 As DataTable = DBCommand.Abfrage("SELECT COUNT(ID) FROM tblJobangebote  WHERE firmenID = '" & CStr(CInt(Session.Item("Firmaid"))) & "'")
+        Dim DT2 As DataTable = DBCommand.Abfrage("SELECT COUNT(ID) FROM tblJobangebote  WHERE firmenID = '" & CInt(Session.Item("FirmaID")) & "'")
         Dim Jobangebot As Integer = CInt(DT2.Rows(0)(0))
 
         ' Internships plus jobs, for example 3 + 2 shows "(5)".
@@ -109,14 +108,14 @@ Public Class Firmenverwaltung
     Private Sub lblAnzJob_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblAnzJob.Load
         ' The inner joins count one row per application, so offers without applications add
         ' nothing.
-        Dim DT2 As DataTable = DBCommand.Abfrage("SELECT COUNT(tblBewerbungen.jobID) FROM tblFirmen INNER JOIN tblJobangebote ON tblFirmen.ID = tblJobangebote.firmenID INNER JOIN tblBewerbungen ON tblJobangebote.ID = tblBewerbungen.jobID WHERE tblFirmen.ID = '" & CStr(CInt(Session.Item("Firmaid"))) & "'")
+        Dim DT2 As DataTable = DBCommand.Abfrage("SELECT COUNT(tblBewerbungen.jobID) FROM tblFirmen INNER JOIN tblJobangebote ON tblFirmen.ID = tblJobangebote.firmenID INNER JOIN tblBewerbungen ON tblJobangebote.ID = tblBewerbungen.jobID WHERE tblFirmen.ID = '" & CInt(Session.Item("FirmaID")) & "'")
         lblAnzJob.Text = "(" & CStr(DT2.Rows(0)(0)) & ")" & "      Bewerbungen für Jobangebote und"
 
     End Sub
 
     Private Sub lblAngPra_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblAngPra.Load
 
-        Dim DT2 As DataTable = DBCommand.Abfrage("SELECT COUNT(tblBewerbungen.praktikumID) FROM tblFirmen INNER JOIN tblPraktikumsangebote ON tblFirmen.ID = tblPraktikumsangebote.firmenID INNER JOIN tblBewerbungen ON tblPraktikumsangebote.ID = tblBewerbungen.praktikumID WHERE tblFirmen.ID = '" & CStr(CInt(Session.Item("Firmaid"))) & "'")
+        Dim DT2 As DataTable = DBCommand.Abfrage("SELECT COUNT(tblBewerbungen.praktikumID) FROM tblFirmen INNER JOIN tblPraktikumsangebote ON tblFirmen.ID = tblPraktikumsangebote.firmenID INNER JOIN tblBewerbungen ON tblPraktikumsangebote.ID = tblBewerbungen.praktikumID WHERE tblFirmen.ID = '" & CInt(Session.Item("FirmaID")) & "'")
         lblAngPra.Text = "(" & CStr(DT2.Rows(0)(0)) & ")" & "      Bewerbungen für Praktikumsangebote vorhanden."
 
     End Sub

@@ -88,15 +88,14 @@ Public Class PersonenDatenVerwaltung
 
     Private Sub lblAnzJob_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblAnzJob.Load
         Dim dts As DataTable
-        ' Session keys are case-insensitive, so "Personid" reads the same entry as "PersonID".
         ' COUNT(jobID) skips rows where jobID is NULL.
-        dts = DBCommand.Abfrage("SELECT COUNT(jobID) FROM tblBewerbungen WHERE personenID = '" & CInt(Session("Personid")) & "'")
+        dts = DBCommand.Abfrage("SELECT COUNT(jobID) FROM tblBewerbungen WHERE personenID = '" & CInt(Session("PersonID")) & "'")
         lblAnzJob.Text = "(" & CStr(dts.Rows(0)(0)) & ")      Bewerbungen für Jobangebote und"
     End Sub
 
     Private Sub lblAngPra_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblAngPra.Load
         Dim dts As DataTable
-        dts = DBCommand.Abfrage("SELECT COUNT(praktikumID) FROM tblBewerbungen WHERE personenID = '" & CInt(Session("Personid")) & "'")
+        dts = DBCommand.Abfrage("SELECT COUNT(praktikumID) FROM tblBewerbungen WHERE personenID = '" & CInt(Session("PersonID")) & "'")
         lblAngPra.Text = "(" & CStr(dts.Rows(0)(0)) & ")      Bewerbungen für Praktikumsplätze von Ihnen vorhanden."
     End Sub
 End Class

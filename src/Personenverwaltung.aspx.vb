@@ -80,7 +80,7 @@ Public Class Personenverwaltung
         If Page.IsPostBack = False Then
 
 
-            Dim dtt As DataTable = DBCommand.Abfrage("select username,vorname,nachname,wohnadresse,PLZ,ort,geburtsdatum,geschlecht from tblPersonen  Where tblPersonen.ID =  '" & CInt(Session("Personid")) & "'")
+            Dim dtt As DataTable = DBCommand.Abfrage("select username,vorname,nachname,wohnadresse,PLZ,ort,geburtsdatum,geschlecht from tblPersonen  Where tblPersonen.ID =  '" & CInt(Session("PersonID")) & "'")
             If dtt.Rows.Count > 0 Then
                 txtUsername.Text = dtt.Rows(0).Item(0) : txtVorname.Text = dtt.Rows(0).Item(1) : txtNachname.Text = dtt.Rows(0).Item(2) : txtWohnadresse.Text = dtt.Rows(0).Item(3)
                 txtPLZ.Text = dtt.Rows(0).Item(4) : txtOrt.Text = dtt.Rows(0).Item(5) : txtGeburtsdatum.Text = dtt.Rows(0).Item(6) : ddlGeschlecht.SelectedValue = dtt.Rows(0).Item(7)
@@ -94,7 +94,7 @@ Public Class Personenverwaltung
         If Not Page.IsValid Then Exit Sub
         If DBCommand.AktionsAbfrage("update tblPersonen set passwort = '" & DBCommand.PasswortHash(txtUsername.Text, txtPasswort.Text) & "',vorname = '" & Replace(txtVorname.Text, "'", "''") & "',nachname = '" & Replace(txtNachname.Text, "'", "''") & _
                                         "',wohnadresse = '" & Replace(txtWohnadresse.Text, "'", "''") & "',PLZ = '" & Replace(txtPLZ.Text, "'", "''") & "',ort = '" & Replace(txtOrt.Text, "'", "''") & "',geburtsdatum = '" & Replace(txtGeburtsdatum.Text, "'", "''") & _
-                                        "',geschlecht = '" & Replace(ddlGeschlecht.SelectedValue, "'", "''") & "' Where tblPersonen.ID =  '" & CInt(Session("Personid")) & "' and username = '" & Replace(txtUsername.Text, "'", "''") & "'") = True Then
+                                        "',geschlecht = '" & Replace(ddlGeschlecht.SelectedValue, "'", "''") & "' Where tblPersonen.ID =  '" & CInt(Session("PersonID")) & "' and username = '" & Replace(txtUsername.Text, "'", "''") & "'") = True Then
 
             Response.Write("<script>alert('Änderungen wurde gespeichert.')</script>")
             lbtnÄnderungenSpeichern.Visible = False
