@@ -74,16 +74,16 @@ Public Class PersonenDatenVerwaltung
     Private Sub lblAngeboteges_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblAngeboteges.Load
         Dim dts As DataTable
         dts = DBCommand.Abfrage("SELECT COUNT(ID) FROM tblPraktikumsangebote ")
-        Dim i As Integer
+        Dim anzahlPraktika As Integer
         ' COUNT always returns exactly one row, so Rows(0) exists even when the table is empty.
-        i = CInt(dts.Rows(0)(0))
-        Dim ii As DataTable
-        ii = DBCommand.Abfrage("SELECT COUNT(ID) FROM tblJobangebote ")
-        Dim iii As Integer
-        iii = CInt(ii.Rows(0)(0))
+        anzahlPraktika = CInt(dts.Rows(0)(0))
+        Dim dtsJobs As DataTable
+        dtsJobs = DBCommand.Abfrage("SELECT COUNT(ID) FROM tblJobangebote ")
+        Dim anzahlJobs As Integer
+        anzahlJobs = CInt(dtsJobs.Rows(0)(0))
         ' + binds tighter than &, so the counts are added before concatenation: 3 internships and
         ' 5 jobs show "(8)".
-        lblAngeboteges.Text = "(" & i + iii & ")      Angeboten Gesamt."
+        lblAngeboteges.Text = "(" & anzahlPraktika + anzahlJobs & ")      Angeboten Gesamt."
     End Sub
 
     Private Sub lblAnzJob_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblAnzJob.Load
