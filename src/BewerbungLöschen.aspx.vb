@@ -90,7 +90,7 @@ Public Class BewerbungLöschen
         lblUsername.Text = CStr(Session("Name")) & "´s"
     End Sub
 
-    Private Sub optPraktikumsplatz_CheckedChanged1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPraktikumsplatz.CheckedChanged
+    Private Sub optPraktikumsplatz_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optPraktikumsplatz.CheckedChanged
         dgrBewerbungen.Visible = True
         dgrBewerbungen.CurrentPageIndex = 0
         fillDataGrid()
