@@ -26,13 +26,13 @@ Public Class PersonenJobSuche
     '* Name: fillDataGrid	                                                                 *
     '*                                                                                       *
     '* Beschreibung:																	     *
-    '*  Diese Funktion dient zur f&uuml;llung der des DataGrids.    			             *
+    '*  Diese Funktion dient zur füllung der des DataGrids.    			                  *
     '*                                                                                       *
     '* Eingabeparameter:                                                                     *
     '*	-                                 													 *
     '*          																	         *
     '*                                                                                       *
-    '* R&uuml;ckgabe:  Boolean                                                               *
+    '* Rückgabe:  Boolean                                                                    *
     '*                                                                                       *
     '* Datum: 09.04.2003                                                                     *
     '*                                                                                       *
@@ -234,7 +234,7 @@ Public Class PersonenJobSuche
     '* Name: lbtnAbbrechen_Click	                                                         *
     '*                                                                                       *
     '* Beschreibung:																	     *
-    '*  Der Benutzer kann die Suche abbrechen und wird auf die Personaenverwaltung           *
+    '*  Der Benutzer kann die Suche abbrechen und wird auf die Personenverwaltung            *
     '*  weitergeleitet.                                                                      *
     '*                                                                                       *
     '* Eingabeparameter:                                                                     *
@@ -258,7 +258,7 @@ Public Class PersonenJobSuche
     '* Name: lbtnSuchen_Click	                                                             *
     '*                                                                                       *
     '* Beschreibung:																	     *
-    '*  Nach dem Best&auml;tigen des OK-Buttons werden die eingegebenen Werte gepr&uumlft    *
+    '*  Nach dem Bestätigen des OK-Buttons werden die eingegebenen Werte geprüft             *
     '*  und in einer Datagrid angezeigt.                                                     *
     '*                                                                                       *
     '* Eingabeparameter:                                                                     *
@@ -284,14 +284,14 @@ Public Class PersonenJobSuche
     '* Name: optJobangebot_CheckedChanged	                                                 *
     '*                                                                                       *
     '* Beschreibung:																	     *
-    '*  Wenn die Radiobutton Jobangebot  oder Praktikumsplatz ge&auml;ndert wird,            *
+    '*  Wenn die Radiobutton Jobangebot  oder Praktikumsplatz geändert wird,                 *
     '*  wird die Datagrid aktualisiert.                                                      *
     '*                                                                                       *
     '* Eingabeparameter:																     *
     '*		-                 													             *
     '*          																	         *
     '*                                                                                       *
-    '* R&uuml;ckgabe: -      	                                                             *
+    '* Rückgabe: -      	                                                                  *
     '*                                                                                       *
     '* Datum: 09.04.2003                                                                     *
     '*                                                                                       *
@@ -309,7 +309,7 @@ Public Class PersonenJobSuche
     '* Name: optPraktikumsplatz_CheckedChanged	                                             *
     '*                                                                                       *
     '* Beschreibung:																	     *
-    '*  Wenn die Radiobutton Jobangebot  oder Praktikumsplatz ge&auml;ndert wird,            *
+    '*  Wenn die Radiobutton Jobangebot  oder Praktikumsplatz geändert wird,                 *
     '*  wird die Datagrid aktualisiert.                                                      *
     '*                                                                                       *
     '* Eingabeparameter:																     *
